@@ -319,7 +319,7 @@ Module Mobule1
   Public Sub PisiArt(ByVal OtvoriZatvori As Integer, ByVal BrojStavke As Integer, ByVal Sifra As String, ByVal Tarifa As String, ByVal Naziv As String, ByVal Cena As String, ByVal Kolicina As String, ByVal Popust As String, ByVal PopustIznos As String, ByVal Indikator As String)
     If OtvoriZatvori = 1 Then
       ' CreateText replaces any existing file, so an unfinished earlier sale file is lost.
-      Pisac = File.CreateText("C:\EVRILIX\ABC.TXT")
+      Pisac = File.CreateText("\EVRILIX\ABC.TXT")
     End If
 
     If vTipKase = "FP550" Then
@@ -442,8 +442,8 @@ Module Mobule1
 
     '-------------------------------------------------------------------------------------------------------------------------
     If vTipKase = "FP550" Or vTipKase = "GP550" Then
-      If File.Exists("C:\EVRILIX\ABC_001.OK") = True Then
-        sr = New StreamReader("C:\EVRILIX\ABC_001.OK")
+      If File.Exists("\EVRILIX\ABC_001.OK") = True Then
+        sr = New StreamReader("\EVRILIX\ABC_001.OK")
         SadrazajKomande = ""
         SadrazajKomande = sr.ReadToEnd
         sr.Close()
@@ -517,7 +517,7 @@ Prodji:
     Dim linT As String
 
     Dim objReader As System.IO.StreamReader
-    objReader = System.IO.File.OpenText("C:\UlaznaDatoteka.txt")
+    objReader = System.IO.File.OpenText("\UlaznaDatoteka.txt")
 
     Do While Not objReader.EndOfStream
 
@@ -537,7 +537,7 @@ Prodji:
     Kolicina = "0"
     DEP = "0"
     If OtvoriZatvori = 1 Or OtvoriZatvori = 3 Then
-      Pisac = File.CreateText("C:\EVRILIX\HCPART.xml")
+      Pisac = File.CreateText("\EVRILIX\HCPART.xml")
 
       Pisac.WriteLine("<?xml version='1.0' encoding='UTF-8' standalone='yes'?>")
       Pisac.WriteLine("<ARTICAL>")
@@ -573,7 +573,7 @@ Prodji:
       Pisac.Close()
       ' The copy name carries only a 12-hour time to the second, and an existing file with that
       ' name is overwritten.
-      File.Copy("C:\EVRILIX\HCPART.xml", vPutKa & "\ART_" & Format(Now, "hhmmss") & ".XML", True)
+      File.Copy("\EVRILIX\HCPART.xml", vPutKa & "\ART_" & Format(Now, "hhmmss") & ".XML", True)
     End If
   End Sub
 
@@ -1036,7 +1036,7 @@ Prodji:
   '-----------------------------------------------------------------------------------------------------------------------------------------
   Public Sub danmesgod(ByRef datum As String, ByRef dd As String, ByRef mm As String, ByRef gg As String)
     mm = Month(datum)
-    dd = Day(datum)
+    dd = DateAndTime.Day(datum)
     gg = Mid(CStr(Year(datum)), 3, 2)
   End Sub
   '-------------------------------------------------------------------------------------------------------------------------------------------
@@ -1291,7 +1291,7 @@ Prodji:
 
   Public Sub HCPKomandaSTANJE_KASE()
     '-------------------------------------------------------------------------------------------------------------------------------------------
-    Pisac = File.CreateText("C:\EVRILIX\HCPKOM.xml")
+    Pisac = File.CreateText("\EVRILIX\HCPKOM.xml")
     ' Writes a single-command file, puts a time-named copy into vPutKa, then waits for the reply
     ' in vPutIz.
     Pisac.WriteLine("<?xml version='1.0' encoding='UTF-8' standalone='yes'?>")
@@ -1299,14 +1299,14 @@ Prodji:
     Pisac.WriteLine("  <DATA CMD='STANJE_KASE'/>")
     Pisac.WriteLine("</KOMANDE>")
     Pisac.Close()
-    File.Copy("C:\EVRILIX\HCPKOM.xml", vPutKa & "\KOM_" & Format(Now, "hhmmss") & ".XML", True)
+    File.Copy("\EVRILIX\HCPKOM.xml", vPutKa & "\KOM_" & Format(Now, "hhmmss") & ".XML", True)
     PutKomande = vPutIz & "\registar_state.XML"
     KomandaCitaj(PutKomande, "STANJE_KASE")
   End Sub
   '-------------------------------------------------------------------------------------------------------------------------------------------
   Public Sub HCPKomandaBROJ_RACUNA()
     '-------------------------------------------------------------------------------------------------------------------------------------------
-    Pisac = File.CreateText("C:\EVRILIX\HCPKOM.xml")
+    Pisac = File.CreateText("\EVRILIX\HCPKOM.xml")
     Pisac.WriteLine("<?xml version='1.0' encoding='UTF-8' standalone='yes'?>")
     Pisac.WriteLine("<KOMANDE>")
     Pisac.WriteLine("  <DATA CMD='USER_COMMAND' COMMAND_BYTE='9'>")
@@ -1314,7 +1314,7 @@ Prodji:
     Pisac.WriteLine("  </DATA>")
     Pisac.WriteLine("</KOMANDE>")
     Pisac.Close()
-    File.Copy("C:\EVRILIX\HCPKOM.xml", vPutKa & "\KOM_" & Format(Now, "hhmmss") & ".XML", True)
+    File.Copy("\EVRILIX\HCPKOM.xml", vPutKa & "\KOM_" & Format(Now, "hhmmss") & ".XML", True)
     ' The result ends up in BrojFiskalnogIsecka. It is 0 if no reply appears within the polling
     ' window of KomandaCitaj.
     PutKomande = vPutIz & "\user_command_reply.xml"

@@ -26,7 +26,7 @@ Public Class frmCeka
         If vTipKase = "FP550" Or vTipKase = "FP550V7" Or vTipKase = "GP550" Then
             Prenesi()
             ' The sale is saved by Prenesi before the receipt file reaches the link folder.
-            File.Copy("C:\EVRILIX\ABC.TXT", vPutKa + "\ABC_001.TXT", True)
+            File.Copy("\EVRILIX\ABC.TXT", vPutKa + "\ABC_001.TXT", True)
 
         End If
 
@@ -35,7 +35,7 @@ Public Class frmCeka
             Prenesi()
             ' PredlozenBroj is padded to five digits, so 42 gives "00042.BON".
             PutDoBona = vPutKa + "\" + Format(PredlozenBroj, "00000") + ".BON"
-            File.Copy("C:\EVRILIX\ABC.TXT", vPutKa + "\ABC.TXT", True)
+            File.Copy("\EVRILIX\ABC.TXT", vPutKa + "\ABC.TXT", True)
             ' Copying under a fixed name and then renaming means the .BON name appears only after
             ' the copy has finished.
             Rename(vPutKa + "\ABC.TXT", PutDoBona)
@@ -47,7 +47,7 @@ Public Class frmCeka
             Prenesi()
             ' Six-digit padding here, so 42 gives "RAC_000042.XML".
             PutDoBona = vPutKa + "\RAC_" + Format(PredlozenBroj, "000000") + ".XML"
-            File.Copy("C:\EVRILIX\ABC.TXT", vPutKa + "\ABC.TXT", True)
+            File.Copy("\EVRILIX\ABC.TXT", vPutKa + "\ABC.TXT", True)
             Rename(vPutKa + "\ABC.TXT", PutDoBona)
 
         End If

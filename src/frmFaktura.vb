@@ -449,11 +449,11 @@ Public Class frmFaktura
     Private Sub cmdUgovor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUgovor.Click
         If vbooZapisPostoji Then
             ' One folder per Godina. CreateDirectory does nothing if the folder already exists.
-            Dim putanja As String = "C:\UgovorEVRILIX" & Godina
+            Dim putanja As String = "\UgovorEVRILIX" & Godina
             System.IO.Directory.CreateDirectory(putanja)
             sDocName = putanja & "\UGOVOR-" & BrojRacuna & ".doc"
             ' Overwrites any earlier contract for the same receipt.
-            System.IO.File.Copy("C:\EVRILIX\UGOVORsablon.doc", sDocName, True)
+            System.IO.File.Copy("\EVRILIX\UGOVORsablon.doc", sDocName, True)
             gSQL2 = "SELECT * FROM MatKomitent WHERE Sifra = " & Val(T1.Text)
             CitajTabeluL(myTable3, _
             gSQL2, " ")

@@ -20,16 +20,16 @@ Public Class frmKasaKomandeStampacu
             FileSystemWatcher2.EnableRaisingEvents = True
         End If
         If vTipKase = "FP550" Or vTipKase = "FP550V7" Then
-            swFajlKomande = File.CreateText("C:\EVRILIX\CMD.TXT")
+            swFajlKomande = File.CreateText("\EVRILIX\CMD.TXT")
             swFajlKomande.WriteLine("140")
             swFajlKomande.Close()
 
-            File.Copy("C:\EVRILIX\CMD.TXT", vPutKOMANDI & "\CMD_001.TXT", True)
+            File.Copy("\EVRILIX\CMD.TXT", vPutKOMANDI & "\CMD_001.TXT", True)
         End If
         If vTipKase = "COLIBRI" Or vTipKase = "FAVORITE" Then
-            swFajlKomande = File.CreateText("C:\EVRILIX\ik.sys")
+            swFajlKomande = File.CreateText("\EVRILIX\ik.sys")
             swFajlKomande.Close()
-            File.Copy("C:\EVRILIX\ik.sys", vPutKOMANDI & "\ik.sys", True)
+            File.Copy("\EVRILIX\ik.sys", vPutKOMANDI & "\ik.sys", True)
 
         End If
 

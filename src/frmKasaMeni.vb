@@ -94,8 +94,8 @@ Public Class frmKasaMeni
 
     Private Sub KojuBazu()
 
-        ' For example, Godina 2024 gives C:\EVRILIX\KASA2024.MDB.
-        putD = "C:\EVRILIX\KASA" & Godina & ".MDB"
+        ' For example, Godina 2024 gives \EVRILIX\KASA2024.MDB.
+        putD = "\EVRILIX\KASA" & Godina & ".MDB"
 
         Dim x As Boolean = IO.File.Exists(putD)
 
@@ -294,13 +294,13 @@ Public Class frmKasaMeni
 
         ' The new file is always named for the current calendar year and copied from the previous
         ' calendar year's file. Godina, including a year chosen with F8, plays no part in this.
-        PutDn = "C:\EVRILIX\KASA" & DateAndTime.Now.Year & ".MDB"
+        PutDn = "\EVRILIX\KASA" & DateAndTime.Now.Year & ".MDB"
 
         If IO.File.Exists(PutDn) Then
             MsgBox("GODINA koju zelite da otvorite VEC POSTOJI !", MsgBoxStyle.Information, "Obavestenje")
             Exit Sub
         End If
-        putD = "C:\EVRILIX\KASA" & DateAndTime.Now.Year - 1 & ".MDB"
+        putD = "\EVRILIX\KASA" & DateAndTime.Now.Year - 1 & ".MDB"
         If Not IO.File.Exists(putD) Then
 
             MsgBox("NE POSTOJI NI PRETHODNA GODINA, NEMOZETE ODTVORITI TEKUCKU !", MsgBoxStyle.Information, "Obavestenje")
@@ -352,8 +352,8 @@ Public Class frmKasaMeni
 
         '----------------------------------------------------------------------------------------
         Dim path As String = putD
-        ' For example, C:\EVRILIX\KASA2024.MDB is rebuilt by way of
-        ' C:\EVRILIX\KASA2024.MDB.COPY.
+        ' For example, \EVRILIX\KASA2024.MDB is rebuilt by way of
+        ' \EVRILIX\KASA2024.MDB.COPY.
         Dim pathNew As String = putD & ".COPY"
         RekonstrukcijaBaze(path, pathNew)
         '-----------------------------------------------------------------------------------------

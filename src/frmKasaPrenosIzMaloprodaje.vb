@@ -525,7 +525,7 @@ Public Class frmKasaPrenosIzMaloprodaje
             ' The writer is closed before Notepad opens the file so that all lines are flushed. It
             ' exists only when BrojIzmena > 0.
             PisiTekst.Close()
-            System.Diagnostics.Process.Start("notepad.exe", "C:\EVRILIX\IzvestajOPromenama.TXT")
+            System.Diagnostics.Process.Start("notepad.exe", "\EVRILIX\IzvestajOPromenama.TXT")
         End If
         Me.Cursor = Cursors.Default
         cmdKraj.Enabled = True
@@ -724,7 +724,7 @@ Public Class frmKasaPrenosIzMaloprodaje
 
         If BrojIzmena = 0 Then
 
-            PisiTekst = System.IO.File.CreateText("C:\EVRILIX\IzvestajOPromenama.TXT")
+            PisiTekst = System.IO.File.CreateText("\EVRILIX\IzvestajOPromenama.TXT")
             PisiTekst.WriteLine(Now.ToString("dd/MM/yyyy HH:mm"))
 
         End If

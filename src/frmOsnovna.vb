@@ -270,19 +270,19 @@ Public Class frmOsnovna
                             ' The display command is written locally and copied over CMD_001.TXT.
                             ' Each new item therefore replaces the previous command instead of
                             ' adding to it.
-                            swFajlKomande = IO.File.CreateText("C:\EVRILIX\CMD.TXT")
+                            swFajlKomande = IO.File.CreateText("\EVRILIX\CMD.TXT")
                             swFajlKomande.WriteLine("10 " & NazivArtikla)
                             swFajlKomande.WriteLine("20 " & Val(T2.Text).ToString() & "X   " & Format(Val(T3.Text), "###,###,##0.00"))
                             swFajlKomande.Close()
-                            IO.File.Copy("C:\EVRILIX\CMD.TXT", vPutKOMANDI & "\CMD_001.TXT", True)
+                            IO.File.Copy("\EVRILIX\CMD.TXT", vPutKOMANDI & "\CMD_001.TXT", True)
                         End If
 
                         If vTipKase = "FP550" Then
-                            swFajlKomande = IO.File.CreateText("C:\EVRILIX\CMD.TXT")
+                            swFajlKomande = IO.File.CreateText("\EVRILIX\CMD.TXT")
                             swFajlKomande.WriteLine("DSP47     " & NazivArtikla)
                             swFajlKomande.WriteLine("DSP35     " & Val(T2.Text).ToString() & "X   " & Format(Val(T3.Text), "###,###,##0.00"))
                             swFajlKomande.Close()
-                            IO.File.Copy("C:\EVRILIX\CMD.TXT", vPutKOMANDI & "\CMD_001.TXT", True)
+                            IO.File.Copy("\EVRILIX\CMD.TXT", vPutKOMANDI & "\CMD_001.TXT", True)
                         End If
 
                         ' Reset for the next item: the quantity goes back to "1.000" and only T1
