@@ -222,7 +222,7 @@ Public Class frmCeka
         If vTipKase = "COLIBRI" Or vTipKase = "FAVORITE" Then
             ' FullPath values containing "sys" are ignored.
             If InStr(e.FullPath, "sys") = 0 Then
-                strArr = e.Name.Split("\"c)
+                strArr = e.Name.Split("\"c, Path.DirectorySeparatorChar)
                 ' A count of 2 accepts only files exactly one subfolder below vPutArhiva.
                 If strArr.Count = 2 Then
                     ' Digits are read from the seventh character of the file name. Val stops at

@@ -14,4 +14,141 @@ Public Class ModuleRulesTests
     vTipKase = "HCPKasa"
     Assert.AreEqual("Čaj, ""x"" :kg", ProveraNaziva("Čaj, ""x""", "kg"))
   End Sub
+  ' One sale as frmOsnovna's SaljiNaStampac sends it after UpisiPlacanje, in the number format of
+  ' the decimal models: two items, the end of the sale, a cheque and the cash (its row carries the
+  ' change added back: 131.00 + 19.00), the end of payment and the cashier. Each row: BrojStavke,
+  ' SifraArtikla, Tarifa, NazivArtikla, Cena, Kolicina.
+  Private Shared ReadOnly Prodaja As String()() = {
+    New String() {"1", "1001", "2", "Hleb :kom", "45.50", "2.000"},
+    New String() {"2", "5", "1", "Mleko :lit", "60.00", "1.500"},
+    New String() {"1000", "END_OF_SALE", "", "", "", ""},
+    New String() {"2001", "PAY_CHEQUE", "", "", "50.00", ""},
+    New String() {"2003", "PAY_CASH", "", "", "150.00", ""},
+    New String() {"2999", "END_OF_PAY", "", "", "", ""},
+    New String() {"3001", "USER_ID", "", "1", "", ""},
+    New String() {"3002", "USER_NAME", "", "7Petar", "", ""}}
+
+  ' PisiArt row by row as SaljiNaStampac calls it (1 opens, 2 closes); the receipt file it wrote.
+  Private Shared Function Salji(ByVal redovi As String()()) As String()
+    For a As Integer = 0 To redovi.Length - 1
+      Dim r As String() = redovi(a)
+      PisiArt(If(a = 0, 1, If(a = redovi.Length - 1, 2, 0)), CInt(r(0)), r(1), r(2), r(3), r(4), r(5), "", "", "")
+    Next
+    Return File.ReadAllLines("\EVRILIX\ABC.TXT")
+  End Function
+
+  <Test>
+  Public Sub PisiArt_FP550_EveryRowInFixedColumnsWithZeroDiscounts()
+    vTipKase = "FP550"
+    Dim l As String() = Salji(Prodaja)
+    Assert.AreEqual(8, l.Length)
+    Assert.AreEqual("1001" & Space(16) & "2Hleb :kom" & Space(41) & "     45.50     2.000         0         0" & Space(10), l(0))
+    Assert.AreEqual("END_OF_SALE" & Space(80) & "         0         0" & Space(10), l(2))
+    Assert.AreEqual("PAY_CASH" & Space(63) & "    150.00" & Space(10) & "         0         0" & Space(10), l(4))
+    Assert.AreEqual("USER_NAME" & Space(12) & "7Petar" & Space(64) & "         0         0" & Space(10), l(7))
+  End Sub
+
+  <Test>
+  Public Sub PisiArt_GP550_ItemsPaymentsAndCashierWithoutMarkers()
+    vTipKase = "GP550"
+    Dim l As String() = Salji(Prodaja)
+    Assert.AreEqual(5, l.Length)
+    Assert.AreEqual("1001" & Space(16) & "2Hleb :kom" & Space(41) & "     45.50     2.000", l(0))
+    Assert.AreEqual("PAY_CHEQUE" & Space(61) & "     50.00" & Space(10), l(2))
+    Assert.AreEqual("USER_NAME" & Space(12) & "7Petar" & Space(64), l(4))
+  End Sub
+
+  <Test>
+  Public Sub PisiArt_FP550V7_KrajBonaNumberedTendersAndNoEndOfPay()
+    vTipKase = "FP550V7"
+    Dim l As String() = Salji(Prodaja)
+    Assert.AreEqual(7, l.Length)
+    Assert.AreEqual("1001" & Space(16) & "2Hleb :kom" & Space(31) & "     45.50" & "2.000     ", l(0))
+    Assert.AreEqual("KRAJBONA" & Space(73), l(2))
+    Assert.AreEqual("PAY_1" & Space(56) & "     50.00" & Space(10), l(3))
+    Assert.AreEqual("PAY_3" & Space(56) & "    150.00" & Space(10), l(4))
+    Assert.AreEqual("USER_ID" & Space(14) & "1" & Space(59), l(5))
+  End Sub
+
+  <Test>
+  Public Sub PisiArt_COLIBRI_HeaderItemsAndPaymentsInWholeNumbers()
+    vTipKase = "COLIBRI"
+    vDuzinaNaziva = "20"
+    vlngKasir = 7
+    ' These models take hundredths and thousandths, as SaljiNaStampac formats them.
+    Dim l As String() = Salji({
+      New String() {"1", "1001", "2", "Hleb :kom", "4550", "2000"},
+      New String() {"2", "5", "1", "Mleko :lit", "6000", "1500"},
+      New String() {"1000", "END_OF_SALE", "", "", "", ""},
+      New String() {"2001", "PAY_CHEQUE", "", "", "5000", ""},
+      New String() {"2003", "PAY_CASH", "", "", "15000", ""},
+      New String() {"2999", "END_OF_PAY", "", "", "", ""},
+      New String() {"3001", "USER_ID", "", "1", "", ""},
+      New String() {"3002", "USER_NAME", "", "7Petar", "", ""}})
+    Assert.AreEqual(5, l.Length)
+    StringAssert.IsMatch("^100[0-9]{14}0000107$", l(0))
+    Assert.AreEqual("200Hleb :kom" & Space(11) & "000004550" & "00002000" & "00" & "1001" & Space(9) & "02", l(1))
+    Assert.AreEqual("200Mleko :lit" & Space(10) & "000006000" & "00001500" & "00" & "5" & Space(12) & "01", l(2))
+    Assert.AreEqual("3000000000500001", l(3))
+    Assert.AreEqual("3000000001500000", l(4))
+  End Sub
+
+  <Test>
+  Public Sub PisiArt_HCPKasa_RacunWithItemAndPaymentElements()
+    vTipKase = "HCPKasa"
+    Assert.AreEqual({"<?xml version='1.0' encoding='UTF-8' standalone='yes'?>", "<RACUN>",
+                     "  <DATA BCR='1001' PRC='45.50' AMN='2.000'/>", "  <DATA BCR='5' PRC='60.00' AMN='1.500'/>",
+                     "  <DATA PAY='C' AMN='50.00'/>", "  <DATA PAY='G' AMN='150.00'/>", "</RACUN>"}, Salji(Prodaja))
+  End Sub
+
+  <Test>
+  Public Sub NadjiBrojFiskalnog_FP550_NumberAfterTheCommaOfTheOkFile()
+    vTipKase = "FP550"
+    File.WriteAllText("\EVRILIX\ABC_001.OK", ",123")
+    Assert.AreEqual(123, NadjiBrojFiskalnog())
+    File.Delete("\EVRILIX\ABC_001.OK")
+    Assert.AreEqual(0, NadjiBrojFiskalnog())
+  End Sub
+
+  <Test>
+  Public Sub NadjiBrojFiskalnog_COLIBRI_HighestInTheArchiveAndZeroFilesDeleted()
+    vTipKase = "COLIBRI"
+    vPutArhiva = "\EVRILIX\ArhivaProba"
+    Directory.CreateDirectory(vPutArhiva)
+    Try
+      Assert.AreEqual(0, NadjiBrojFiskalnog())
+      Directory.CreateDirectory(vPutArhiva & "\20240101")
+      Directory.CreateDirectory(vPutArhiva & "\20240102")
+      For Each f As String In {"20240101\ISECAK000041.TXT", "20240101\ik.sys", "20240102\ISECAK000043.TXT", "20240102\ISECAK000000.TXT", "20240102\ISECAKxx.TXT"}
+        File.WriteAllText(vPutArhiva & "\" & f, "")
+      Next
+      Assert.AreEqual(43, NadjiBrojFiskalnog())
+      Assert.IsFalse(File.Exists(vPutArhiva & "\20240102\ISECAK000000.TXT"))
+      Assert.IsFalse(File.Exists(vPutArhiva & "\20240102\ISECAKxx.TXT"))
+      Assert.IsTrue(File.Exists(vPutArhiva & "\20240101\ik.sys"))
+    Finally
+      Directory.Delete(vPutArhiva, True)
+    End Try
+  End Sub
+
+  ' The start (frmKasaMeni's ChangeSystemShortDateFormat and FormClosed) reads and sets the short
+  ' date format through kernel32; here through the stand-in beside the program.
+  <Test>
+  Public Sub GetUserLocaleInfo_ReadsTheShortDateFormatThatSetLocaleInfoKeeps()
+    Dim f As String = Path.Combine(Path.GetTempPath(), "sshortdate-" & Guid.NewGuid().ToString("N"))
+    File.WriteAllText(f, "dd.MM.yyyy" & vbLf)
+    Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", f)
+    Try
+      Dim lcid As Integer = GetSystemDefaultLCID()
+      ' It returns the length with the closing null and keeps the text in StariFormatDatuma.
+      Assert.AreEqual("11", GetUserLocaleInfo(lcid, LOCALE_SSHORTDATE))
+      Assert.AreEqual("dd.MM.yyyy", StariFormatDatuma)
+      SetLocaleInfo(lcid, LOCALE_SSHORTDATE, "M/d/yyyy")
+      GetUserLocaleInfo(lcid, LOCALE_SSHORTDATE)
+      Assert.AreEqual("M/d/yyyy", StariFormatDatuma)
+    Finally
+      Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", Nothing)
+      File.Delete(f)
+    End Try
+  End Sub
 End Class
