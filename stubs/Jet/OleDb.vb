@@ -55,7 +55,8 @@ Friend Module Jet
     ' #date# as Jet reads it (month first), in the stored form.
     sql = Regex.Replace(sql, "#([^#]+)#", Function(m As Match) "'" & DateTime.Parse(m.Groups(1).Value, US).ToString(FormatDatuma, CultureInfo.InvariantCulture) & "'")
     ' FORMAT(Datum, 'M/d/yyyy') = #date#: Jet reads the text back as that day's date.
-    sql = Regex.Replace(sql, "\bFORMAT\s*\(\s*([^,()]+?)\s*," & "\s*" & L & "\s*\)", "datetime(date($1))", ic)
+    sql = Regex.Replace(sql, "\bFORMAT\s*\(\s*([^,()]+?)\s*,\s*" & L & "\s*\)",
+                        Function(m As Match) If(Tekst(m.Groups(2).Value).ToUpper() = "M/D/YYYY", "datetime(date(" & m.Groups(1).Value & "))", m.Value), ic)
     sql = Regex.Replace(sql, "\[;database=([^\]]+)\]\.", Function(m As Match) Baza(m.Groups(1).Value) & ".", ic)
     sql = Regex.Replace(sql, "(\w+)\s+IN\s+" & L, Function(m As Match) Baza(Tekst(m.Groups(2).Value)) & "." & m.Groups(1).Value, ic)
     sql = Regex.Replace(sql, ";\s*(UNION)\b", " $1", ic)
