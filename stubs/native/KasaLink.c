@@ -104,20 +104,31 @@ static char *uzmi(const char *p)
     return t;
 }
 
-static void polje(const char *l, size_t od, size_t sirina, char *out)
+/* The byte where the given character starts: the program counts columns in characters (UTF-8). */
+static size_t bajt(const char *l, size_t znakova)
 {
-    size_t n = strlen(l), a, b;
-    out[0] = 0;
-    if (od >= n)
-        return;
-    a = od;
-    b = (od + sirina < n) ? od + sirina : n;
+    size_t i = 0;
+    while (l[i] && znakova--)
+        for (i++; (l[i] & 0xC0) == 0x80; i++)
+            ;
+    return i;
+}
+
+/* Bytes a to b of the line, without the spaces around them. */
+static void izrezi(const char *l, size_t a, size_t b, char *out)
+{
     while (a < b && l[a] == ' ')
         a++;
     while (b > a && l[b - 1] == ' ')
         b--;
     memcpy(out, l + a, b - a);
     out[b - a] = 0;
+}
+
+static void polje(const char *l, size_t od, size_t sirina, char *out)
+{
+    size_t a = bajt(l, od);
+    izrezi(l, a, a + bajt(l + a, sirina), out);
 }
 
 static int broj(const char *s, double *v)
@@ -219,7 +230,7 @@ static const char *racun_fp(char *t, int *n)
 {
     static char greska[128];
     size_t w = strcmp(tip, "FP550V7") == 0 ? 40 : 50;
-    char sifra[64], naziv[128], c[64], k[64], kasir[128] = "";
+    char sifra[96], naziv[256], c[64], k[64], kasir[256] = "";
     double cena, kol;
     int red = 0;
     novi();
@@ -286,8 +297,8 @@ static const char *racun_bon(char *t, int *n)
         if (!strncmp(l, "200", 3) && d >= 3 + 34 && d - 34 - 3 < sizeof naziv) {
             if (!cifre(l, d - 34, 9, &cena) || !cifre(l, d - 25, 8, &kol) || cena <= 0 || kol <= 0)
                 goto los;
-            polje(l, 3, d - 37, naziv);
-            polje(l, d - 15, 13, sifra);
+            izrezi(l, 3, d - 34, naziv);
+            izrezi(l, d - 15, d - 2, sifra);
             stavka(sifra, naziv, cena / 100.0, kol / 1000.0);
             continue;
         }
