@@ -10,6 +10,8 @@ Public Class frmPeriodicniIzvestaj
     ' Shared by every report; the period's two dates are its parameters. The last day is taken
     ' whole, since DatumRacuna holds the time of the sale.
     Const Period As String = " KasaRacun.IndikatorCekanja <> 9 AND KasaRacun.DatumRacuna >= ? AND KasaRacun.DatumRacuna < ? "
+    ' The day of a sale; the days are put in order by their first sale.
+    Const Dan As String = "Format(KasaRacun.DatumRacuna, 'M/d/yyyy')"
 
     Private Sub frmPeriodicniIzvestaj_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DateTimePicker1.Value = Today
@@ -17,7 +19,7 @@ Public Class frmPeriodicniIzvestaj
         Select Case TipK
             Case 1
                 Me.Text = "PERIODICNI IZVESTAJ"
-                gSQL = "SELECT Datum, Count(BrojRacuna) AS BrojRacuna, Sum(Iznos) AS Iznos, Sum(Popust) AS Popust FROM (SELECT DateValue(KasaRacun.DatumRacuna) AS Datum, KasaRacun.BrojRacuna, Sum(KasaRacun.Vrednost) AS Iznos, Sum(KasaRacun.PopustVrednost) AS Popust FROM KasaRacun WHERE KasaRacun.BrojStavke < 1000 AND" & Period & "GROUP BY DateValue(KasaRacun.DatumRacuna), KasaRacun.BrojRacuna) AS R GROUP BY Datum ORDER BY Datum"
+                gSQL = "SELECT Datum, Count(BrojRacuna) AS BrojRacuna, Sum(Iznos) AS Iznos, Sum(Popust) AS Popust FROM (SELECT " & Dan & " AS Datum, KasaRacun.BrojRacuna, Sum(KasaRacun.Vrednost) AS Iznos, Sum(KasaRacun.PopustVrednost) AS Popust, Min(KasaRacun.DatumRacuna) AS Vreme FROM KasaRacun WHERE KasaRacun.BrojStavke < 1000 AND" & Period & "GROUP BY " & Dan & ", KasaRacun.BrojRacuna) AS R GROUP BY Datum ORDER BY Min(Vreme)"
             Case 2
                 ' Payment rows: 2001 cheque, 2002 card, 2003 cash, each with its amount in Cena.
                 Me.Text = "SPECIFIKACIJA PLACANJA"
@@ -27,7 +29,7 @@ Public Class frmPeriodicniIzvestaj
                 gSQL = "SELECT KasaRacun.SifraArtikla, First(KasaRacun.NazivArtikla) AS Naziv, Sum(KasaRacun.Kolicina) AS Kolicina, Sum(KasaRacun.Vrednost) AS Vrednost FROM KasaRacun WHERE KasaRacun.BrojStavke < 1000 AND" & Period & "GROUP BY KasaRacun.SifraArtikla ORDER BY KasaRacun.SifraArtikla"
             Case 4
                 Me.Text = "SPECIFIKACIJA DNEVNIH IZVESTAJA"
-                gSQL = "SELECT DateValue(KasaRacun.DatumRacuna) AS Datum, Sum(IIf(KasaRacun.BrojStavke=2001, KasaRacun.Cena, 0)) AS Cek, Sum(IIf(KasaRacun.BrojStavke=2002, KasaRacun.Cena, 0)) AS Kartica, Sum(IIf(KasaRacun.BrojStavke=2003, KasaRacun.Cena, 0)) AS Gotovina FROM KasaRacun WHERE KasaRacun.BrojStavke IN (2001, 2002, 2003) AND" & Period & "GROUP BY DateValue(KasaRacun.DatumRacuna) ORDER BY DateValue(KasaRacun.DatumRacuna)"
+                gSQL = "SELECT " & Dan & " AS Datum, Sum(IIf(KasaRacun.BrojStavke=2001, KasaRacun.Cena, 0)) AS Cek, Sum(IIf(KasaRacun.BrojStavke=2002, KasaRacun.Cena, 0)) AS Kartica, Sum(IIf(KasaRacun.BrojStavke=2003, KasaRacun.Cena, 0)) AS Gotovina FROM KasaRacun WHERE KasaRacun.BrojStavke IN (2001, 2002, 2003) AND" & Period & "GROUP BY " & Dan & " ORDER BY Min(KasaRacun.DatumRacuna)"
             Case 5
                 Me.Text = "PREGLED POPUSTA PO RACUNIMA"
                 gSQL = "SELECT KasaRacun.BrojRacuna, KasaRacun.SifraArtikla, KasaRacun.NazivArtikla, KasaRacun.Kolicina, KasaRacun.CenaPrePopusta, KasaRacun.Cena, KasaRacun.PopustProcenat, KasaRacun.PopustVrednost FROM KasaRacun WHERE KasaRacun.BrojStavke < 1000 AND KasaRacun.PopustVrednost <> 0 AND" & Period & "ORDER BY KasaRacun.BrojRacuna, KasaRacun.BrojStavke"
@@ -37,7 +39,7 @@ Public Class frmPeriodicniIzvestaj
             Case 7
                 ' Internal invoices cover the receipts sold without an invoice (BrojFakture 0).
                 Me.Text = "INTERNI RACUNI"
-                gSQL = "SELECT DateValue(KasaRacun.DatumRacuna) AS Datum, KasaRacun.SifraArtikla, First(KasaRacun.NazivArtikla) AS Naziv, Sum(KasaRacun.Kolicina) AS Kolicina, Sum(KasaRacun.Vrednost) AS Vrednost FROM KasaRacun WHERE KasaRacun.BrojStavke < 1000 AND KasaRacun.BrojFakture = 0 AND" & Period & "GROUP BY DateValue(KasaRacun.DatumRacuna), KasaRacun.SifraArtikla ORDER BY DateValue(KasaRacun.DatumRacuna), KasaRacun.SifraArtikla"
+                gSQL = "SELECT " & Dan & " AS Datum, KasaRacun.SifraArtikla, First(KasaRacun.NazivArtikla) AS Naziv, Sum(KasaRacun.Kolicina) AS Kolicina, Sum(KasaRacun.Vrednost) AS Vrednost FROM KasaRacun WHERE KasaRacun.BrojStavke < 1000 AND KasaRacun.BrojFakture = 0 AND" & Period & "GROUP BY " & Dan & ", KasaRacun.SifraArtikla ORDER BY Min(KasaRacun.DatumRacuna), KasaRacun.SifraArtikla"
         End Select
     End Sub
 
