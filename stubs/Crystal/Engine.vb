@@ -71,6 +71,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         text.Append(p.Key & ": " & p.Value & vbCrLf)
       Next
       Dim widths(FieldNames.Length - 1) As Integer
+      Dim number = Array.ConvertAll(FieldNames, Function(f) Type.GetTypeCode(table.Columns(f).DataType) >= TypeCode.SByte AndAlso Type.GetTypeCode(table.Columns(f).DataType) <= TypeCode.Decimal)
       For Each line In lines
         For i = 0 To FieldNames.Length - 1
           widths(i) = Math.Max(widths(i), line(i).Length)
@@ -79,7 +80,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
       For Each line In lines
         text.Append(vbCrLf)
         For i = 0 To FieldNames.Length - 1
-          text.Append(If(IsNumeric(line(i)), line(i).PadLeft(widths(i)), line(i).PadRight(widths(i))) & "  ")
+          text.Append(If(number(i), line(i).PadLeft(widths(i)), line(i).PadRight(widths(i))) & "  ")
         Next
       Next
       Return text.ToString()
