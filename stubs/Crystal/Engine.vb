@@ -32,8 +32,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Private ReadOnly Parameters As New Dictionary(Of String, String)
 
     ' One condition as the program writes it: {T.F}=number, date({T.F})=#date#, {T.F} = 'text'.
-    Private Shared ReadOnly Condition As New System.Text.RegularExpressions.Regex(
-      "(date\()?\{\w+\.(\w+)\}\)?\s*=\s*(#[^#]*#|'(?:[^']|'')*'|-?[\d.]+)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+    Private Shared ReadOnly Condition As New Regex(
+      "(date\()?\{\w+\.(\w+)\}\)?\s*=\s*(#[^#]*#|'(?:[^']|'')*'|-?[\d.]+)", RegexOptions.IgnoreCase)
 
     Public Sub SetParameterValue(ByVal name As String, ByVal value As Object)
       Dim values As New List(Of String)
@@ -54,7 +54,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
       cn.Dispose()
 
       Dim conditions = Condition.Matches(RecordSelectionFormula)
-      If System.Text.RegularExpressions.Regex.Replace(Condition.Replace(RecordSelectionFormula, ""), "\band\b|\s", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase) <> "" Then
+      If Regex.Replace(Condition.Replace(RecordSelectionFormula, ""), "\band\b|\s", "", RegexOptions.IgnoreCase) <> "" Then
         Throw New Exception("Error in formula: " & RecordSelectionFormula)
       End If
       Dim sort As New List(Of String)
@@ -86,8 +86,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
       Return text.ToString()
     End Function
 
-    Private Shared Function Keeps(ByVal row As DataRow, ByVal conditions As System.Text.RegularExpressions.MatchCollection) As Boolean
-      For Each c As System.Text.RegularExpressions.Match In conditions
+    Private Shared Function Keeps(ByVal row As DataRow, ByVal conditions As MatchCollection) As Boolean
+      For Each c As Match In conditions
         Dim value = row(c.Groups(2).Value)
         Dim literal = c.Groups(3).Value
         If IsDBNull(value) Then Return False
