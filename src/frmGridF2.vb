@@ -1,3 +1,5 @@
+Imports System.Data.OleDb
+
 ''' <summary>
 ''' Lookup list: shows the rows of strSQL ordered by strRedosled; the first cell of the picked row
 ''' goes to IzabranaSifra. A numeric FirmaDod limits the rows to that Firma.
