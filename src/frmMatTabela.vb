@@ -18,7 +18,8 @@ Public Class frmMatTabela
 
     Private Sub cmdUpisi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpisi.Click
         DataGridView1.EndEdit()
-        BindingContext(myTable1).EndCurrentEdit()
+        ' A row typed into the grid's new row is in the table only once its edit ends.
+        If DataGridView1.IsCurrentRowDirty Then BindingContext(myTable1).EndCurrentEdit()
         FizickiUpis(myTable1)
         ' Read again after a good save, so that the keys the database gave new rows are in the grid.
         If myTable1.GetChanges() Is Nothing Then CitajTabelu1(myTable1, "SELECT * FROM " & ImeTabele, " ")

@@ -1,0 +1,192 @@
+Imports System.Drawing
+Imports System.Reflection
+
+' The lookup list, the master-data editors and the administration screens, driven as the user drives them.
+<TestFixture>
+Public Class ScreenTests
+
+  <SetUp>
+  Public Sub Baza()
+    TestBaza.Nova()
+  End Sub
+
+  <TearDown>
+  Public Sub Zatvori()
+    Ui.ClearAnswers()
+  End Sub
+
+  ''' <summary>A key that closes a modal screen, from inside its answer: Ui.Key's DoEvents there would
+  ''' take the message that ends the modal loop under Mono, and ShowDialog would never return.</summary>
+  Private Shared Sub KljucZatvara(ByVal ctl As Control, ByVal k As Keys)
+    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
+  End Sub
+
+  ''' <summary>Answers the next modal window, an editor of type T: runs izmena on its table, saves with Upisi and closes it.</summary>
+  Private Shared Sub Uredi(Of T As frmMatTabela)(ByVal izmena As Action(Of DataTable))
+    Ui.Answer(Function(f)
+                If TypeOf f IsNot T Then Return False
+                Dim e As frmMatTabela = f
+                izmena(e.DataGridView1.DataSource)
+                e.cmdUpisi.PerformClick()
+                KljucZatvara(e.DataGridView1, Keys.Escape)
+                Return True
+              End Function)
+  End Sub
+
+  ''' <summary>The open administration screen, its buttons enabled by a double click as the user does.</summary>
+  Private Shared Function Administracija() As frmKasaAdministracija
+    Dim a As New frmKasaAdministracija
+    a.Show()
+    GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(a, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+    Return a
+  End Function
+
+  <Test>
+  Public Sub Administracija_DoubleClickEnablesButtons_FirmStoreTaxParameterSavedAndReadAgain()
+    Dim a As New frmKasaAdministracija
+    a.Show()
+    Assert.IsFalse(a.cmdFirma.Enabled Or a.cmdSQLNAR.Enabled Or a.cmdFirmaLogo.Enabled)
+    a.Close()
+    a = Administracija()
+    For Each b As Button In {a.cmdFirma, a.cmdObjekat, a.cmdParametri, a.cmdPorezi, a.cmdIzmenaBaze, a.cmdSQLNAR, a.cmdFirmaLogo}
+      Assert.IsTrue(b.Enabled, b.Name)
+    Next
+
+    Uredi(Of frmMatFirma)(Sub(t) t.Rows(0)("Naziv") = "Nova Firma")
+    a.cmdFirma.PerformClick()
+    Uredi(Of frmMatRac)(Sub(t) t.Rows.Add(1, 2, "Prodavnica 2", "1320", "", 2))
+    a.cmdObjekat.PerformClick()
+    Uredi(Of frmMatPorez)(Sub(t) t.Select("Sifra = 1")(0)("StopaPoreza") = 18)
+    a.cmdPorezi.PerformClick()
+    Uredi(Of frmMatParametri)(Sub(t) t.Rows(0)("Par2") = "40")
+    a.cmdParametri.PerformClick()
+    Assert.AreEqual(0, Ui.Pending())
+
+    strSifra_cit = "1"
+    FirmaCit()
+    Assert.AreEqual("Nova Firma", strNaziv_cit)
+    Assert.AreEqual("40", Vrednost("SELECT Par2 FROM KasaParametri WHERE RedniBroj= 1"))
+    strSifra_cit = "1"
+    TbCit()
+    Assert.AreEqual(18, Zpp)
+
+    ' Reopened, the store screen lists the new store; deleted there, it is gone.
+    Dim nazivi As New List(Of String)
+    Uredi(Of frmMatRac)(Sub(t)
+                          For Each r As DataRow In t.Rows
+                            nazivi.Add(r("Naziv"))
+                          Next
+                          t.Select("Sifra = 2")(0).Delete()
+                        End Sub)
+    a.cmdObjekat.PerformClick()
+    CollectionAssert.AreEquivalent({"Prodavnica 1", "Prodavnica 2"}, nazivi)
+    strSifra_cit = "2"
+    MagCit(1)
+    Assert.IsFalse(booPostoji_cit)
+    a.Close()
+  End Sub
+
+  <Test>
+  Public Sub MatKomitent_AddedCustomerIsFoundByKomitentCit()
+    Uredi(Of frmMatKomitent)(Sub(t)
+                               Dim r As DataRow = t.NewRow
+                               r("Sifra") = 77 : r("Naziv") = "Kupac" : r("Mesto") = "Novi Sad" : r("PDV") = "NE" : r("PIB") = "123"
+                               t.Rows.Add(r)
+                             End Sub)
+    Call New frmMatKomitent().ShowDialog()
+    strSifra_cit = "77"
+    KomitentCit()
+    Assert.IsTrue(booPostoji_cit)
+    Assert.AreEqual("Kupac", strNaziv_cit)
+    Assert.AreEqual("NE", vstrPDV_KOMITENTA)
+  End Sub
+
+  <Test>
+  Public Sub FirmaLogo_StoredImageIsShownWhenTheScreenReopens()
+    Dim slika As String = "/EVRILIX/logo.png"
+    Using b As New Bitmap(7, 3)
+      b.Save(slika, Imaging.ImageFormat.Png)
+    End Using
+    Dim a As frmKasaAdministracija = Administracija()
+    Dim velicina As Size
+    Dim bezLogoa As Boolean
+    Ui.Answer(Function(f)
+                Dim l As frmMatFirmaLogo = f
+                bezLogoa = l.PictureBox1.Image Is Nothing
+                l.UpisiLogo(slika)
+                l.Close()
+                Return True
+              End Function)
+    a.cmdFirmaLogo.PerformClick()
+    Ui.Answer(Function(f)
+                velicina = CType(f, frmMatFirmaLogo).PictureBox1.Image.Size
+                f.Close()
+                Return True
+              End Function)
+    a.cmdFirmaLogo.PerformClick()
+    Assert.IsTrue(bezLogoa)
+    Assert.AreEqual(New Size(7, 3), velicina)
+    a.Close()
+  End Sub
+
+  <Test>
+  Public Sub IzmenaBaze_RebuildKeepsTheRowsAndLeavesTheDatabaseOpen()
+    Sql("INSERT INTO MatKomitent (Sifra, Naziv) VALUES (5, 'Kupac')")
+    Dim b As New frmIzmenaBaze
+    b.Show()
+    Dim poruka As String = ""
+    Ui.Answer(Function(f)
+                poruka = f.Text
+                Return Ui.ClickIn(f, "OK")
+              End Function)
+    b.cmdRekonstrukcija.PerformClick()
+    Assert.AreEqual("Obavestenje", poruka)
+    Assert.AreEqual("Kupac", Vrednost("SELECT Naziv FROM MatKomitent WHERE Sifra = 5"))
+    Assert.AreEqual(1, Directory.GetFiles("/EVRILIX", "KASA" & Godina & "_*").Length) ' the copy made first
+    Assert.IsFalse(File.Exists("/EVRILIX/KASA" & Godina & ".MDB.COPY"))
+    b.Close()
+  End Sub
+
+  <Test>
+  Public Sub Sql_RunsAStatementAndShowsItsCount_ShowsTheErrorOfAWrongOne()
+    Dim s As New frmSql
+    s.Show()
+    s.TextBox1.Text = "UPDATE MatPoreza "
+    s.TextBox2.Text = "SET StopaPoreza = 0"
+    s.Izvrsi.PerformClick()
+    Assert.AreEqual("2", s.Rezultat.Text)
+    Dim naslov As String = ""
+    Ui.Answer(Function(f)
+                naslov = f.Text
+                Return Ui.ClickIn(f, "OK")
+              End Function)
+    s.TextBox1.Text = "UPDATE Nema SET "
+    s.Izvrsi.PerformClick()
+    Assert.AreEqual("GRESKA", naslov)
+    Assert.AreEqual("2", s.Rezultat.Text)
+    s.Close()
+  End Sub
+
+  <Test>
+  Public Sub GridF2_ListsTheFirmsRows_EnterPicksTheFirstCell_EscPicksNothing()
+    Sql("INSERT INTO MatRac VALUES (1, 2, 'Magacin', '1320', '', 1)")
+    Sql("INSERT INTO MatRac VALUES (2, 3, 'Tudja', '1320', '', 2)")
+    Dim redovi As Integer
+    Ui.Answer(Function(f)
+                Dim g As frmGridF2 = f
+                redovi = g.DataGridView1.Rows.Count
+                g.DataGridView1.CurrentCell = g.DataGridView1.Rows(1).Cells(1)
+                KljucZatvara(g, Keys.Enter)
+                Return True
+              End Function)
+    TRAZI2("Rac")
+    Assert.AreEqual(2, redovi) ' Firma 1 only, ordered by Naziv: Magacin, Prodavnica 1
+    Assert.AreEqual("1", IzabranaSifra)
+    Ui.Answer(Function(f)
+                KljucZatvara(f, Keys.Escape)
+                Return True
+              End Function)
+    TRAZI2("Rac")
+    Assert.AreEqual("", IzabranaSifra)
+  End Sub
+End Class
