@@ -189,4 +189,30 @@ Public Class ScreenTests
     TRAZI2("Rac")
     Assert.AreEqual("", IzabranaSifra)
   End Sub
+
+  <Test>
+  Public Sub CenovnikPromena_ChangesThePriceFoundByCodeAndByWholesaleCode()
+    Sql("INSERT INTO KasaCenovnik (Sifra, Naziv, Jm, Tarifa, SifraUVel, Cena) VALUES ('101', 'Hleb :kom', 'kom', '1', 'V7', 50)")
+    Dim p As New frmKasaCenovnikPromena
+    p.Show()
+    p.T1.Text = "999"
+    Ui.Key(p.T1, Keys.Enter)
+    Assert.IsTrue(p.T1.Enabled) ' an unknown code stays in the code field
+    p.T1.Text = "101"
+    Ui.Key(p.T1, Keys.Enter)
+    Assert.AreEqual("Hleb :kom 1", p.lbNaziv.Text)
+    Assert.AreEqual("V7", p.lbSifra.Text)
+    p.T2.Text = "55.5"
+    Ui.Key(p.T2, Keys.Enter)
+    Assert.AreEqual(55.5, Vrednost("SELECT Cena FROM KasaCenovnik WHERE Sifra = '101'"))
+    p.rbVeleprodaja.Checked = True
+    p.T1.Text = "V7"
+    Ui.Key(p.T1, Keys.Enter)
+    Assert.AreEqual("101", p.lbSifra.Text)
+    p.T2.Text = "60"
+    Ui.Key(p.T2, Keys.Enter)
+    Assert.AreEqual(60, Vrednost("SELECT Cena FROM KasaCenovnik WHERE Sifra = '101'"))
+    Assert.AreEqual("V7", Vrednost("SELECT SifraUVel FROM KasaCenovnik WHERE Sifra = '101'"))
+    p.Close()
+  End Sub
 End Class
