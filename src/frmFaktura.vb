@@ -465,4 +465,18 @@ Public Class frmFaktura
             UpdateDoc()
         End If
     End Sub
+    ''' <summary>
+    ''' Fills the copy sDocName through Word: the template's placeholders become the customer's
+    ''' Naziv, Adresa and Telefon, and the document is saved in place.
+    ''' </summary>
+    Private Sub UpdateDoc()
+        Dim oWord As New Word.Application
+        Dim oDoc As Word.Document = oWord.Documents.Open(sDocName)
+        oDoc.Content.Find.Execute(FindText:="<Naziv>", ReplaceWith:=Naziv, Replace:=Word.WdReplace.wdReplaceAll)
+        oDoc.Content.Find.Execute(FindText:="<Adresa>", ReplaceWith:=Adresa, Replace:=Word.WdReplace.wdReplaceAll)
+        oDoc.Content.Find.Execute(FindText:="<Telefon>", ReplaceWith:=Telefon, Replace:=Word.WdReplace.wdReplaceAll)
+        oDoc.Save()
+        oDoc.Close()
+        oWord.Quit()
+    End Sub
 End Class
