@@ -45,7 +45,7 @@ Public Class frmKasaPrenosUMaloprodaju
             Try
                 ' The retail KasaRacun has the register's columns in the same order.
                 mySelectComand.CommandType = CommandType.Text
-                mySelectComand.CommandText = "INSERT INTO KasaRacun VALUES (" & Mid(StrDup(myTable.Columns.Count, ",?"), 2) & ")"
+                mySelectComand.CommandText = "INSERT INTO KasaRacun VALUES (" & Replace(Space(myTable.Columns.Count - 1), " ", "?, ") & "?)"
                 mySelectComand.Connection = cnADONet1
                 For Each Red As DataRow In myTable.Rows
                     mySelectComand.Parameters.Clear()
