@@ -14,13 +14,13 @@ Public Class frmCeka
         ' Only the first Created event in vPutIz checks for the .OPIS error file, so this flag
         ' must be reset before the watcher is enabled.
         DrugiFileKreiran = True
-        FileSystemWatcher1.Path = vPutIz
+        FileSystemWatcher1.Path = vPutIz.Replace("\"c, Path.DirectorySeparatorChar)
         FileSystemWatcher1.EnableRaisingEvents = True
 
         progress = 0
         Timer1.Start()
         If vTipKase = "COLIBRI" Or vTipKase = "FAVORITE" Then
-            FileSystemWatcher2.Path = vPutArhiva
+            FileSystemWatcher2.Path = vPutArhiva.Replace("\"c, Path.DirectorySeparatorChar)
             FileSystemWatcher2.EnableRaisingEvents = True
         End If
         If vTipKase = "FP550" Or vTipKase = "FP550V7" Or vTipKase = "GP550" Then

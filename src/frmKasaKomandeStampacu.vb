@@ -13,10 +13,10 @@ Public Class frmKasaKomandeStampacu
         Timer1.Start()
         ' The watchers start before the command file is written, so a reply that arrives quickly
         ' is still caught.
-        FileSystemWatcher1.Path = vPutIz
+        FileSystemWatcher1.Path = vPutIz.Replace("\"c, Path.DirectorySeparatorChar)
         FileSystemWatcher1.EnableRaisingEvents = True
         If vTipKase = "COLIBRI" Or vTipKase = "FAVORITE" Then
-            FileSystemWatcher2.Path = vPutArhiva
+            FileSystemWatcher2.Path = vPutArhiva.Replace("\"c, Path.DirectorySeparatorChar)
             FileSystemWatcher2.EnableRaisingEvents = True
         End If
         If vTipKase = "FP550" Or vTipKase = "FP550V7" Then
