@@ -9,6 +9,9 @@ Public Class SaleTests
   ' Captions of the message boxes answered over the wait screen.
   Private ReadOnly Poruke As New List(Of String)
   Private ReadOnly Odgovoreni As New List(Of Form)
+  ' Closes the modal windows that no answer took, so that a test fails instead of hanging.
+  Private WithEvents Straza As New Timer With {.Interval = 15000}
+  Private Ostavljeni As String
 
   <SetUp>
   Public Sub Pocni()
@@ -22,6 +25,7 @@ Public Class SaleTests
     SveOk = False
     Potvrda = False
     Poruke.Clear()
+    Ostavljeni = ""
   End Sub
 
   <TearDown>
@@ -82,19 +86,38 @@ Public Class SaleTests
     stanje(Keys.ControlKey) = If(dole, &H80, 0)
   End Sub
 
+  Private Sub Straza_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Straza.Tick
+    Dim modalni As New List(Of Form)
+    For Each m As Form In Application.OpenForms
+      If m.Modal Then modalni.Add(m)
+    Next
+    For Each m As Form In modalni
+      Ostavljeni &= " " & m.Name & " " & m.Text
+      m.Close()
+    Next
+  End Sub
+
+  ''' <summary>Runs a step that may open modal windows, watched by Straza.</summary>
+  Private Sub Pazi(ByVal korak As Action)
+    Straza.Start()
+    korak()
+    Straza.Stop()
+    Assert.AreEqual("", Ostavljeni, "windows left unanswered")
+  End Sub
+
   ''' <summary>Opens the cash screen as frmKasaMeni's KASA does, and waits for its first receipt.</summary>
   Private Sub Otvori()
     If Link Is Nothing Then PokreniLink()
     NijeOdgovarajucaGodina = True
     F = New frmOsnovna
-    F.Show()
+    Pazi(AddressOf F.Show)
     Aktiviraj(F)
     Assert.That(Cekaj(Function() F.IsDisposed OrElse F.Text.Contains("Fiskalnog")), "the cash screen did not start a receipt")
   End Sub
 
   ''' <summary>A key on the cash screen; the screen is active again after any window the key opened.</summary>
   Private Sub Tipka(ByVal ctl As Control, ByVal k As Keys)
-    Ui.Key(ctl, k)
+    Pazi(Sub() Ui.Key(ctl, k))
     If Not F.IsDisposed Then Aktiviraj(F)
   End Sub
 
@@ -468,11 +491,26 @@ Public Class SaleTests
                 k.Close()
                 Return True
               End Function)
-    m.cmdKomande.PerformClick()
-    m.Close()
+    Pazi(AddressOf m.cmdKomande.PerformClick)
     Assert.AreEqual(0, Ui.Pending())
     Assert.IsTrue(Potvrda)
     Assert.IsFalse(File.Exists(vPutIz & "\CMD_001.OK"))
     StringAssert.Contains("OBRISANI SVI ARTIKLI", Traka())
+    ' COLIBRI: ik.sys, answered in the archive folder.
+    ZaustaviLink()
+    vTipKase = "COLIBRI"
+    PokreniLink()
+    SveOk = False
+    Potvrda = False
+    Odgovor(Of frmKasaKomandeStampacu)(Sub(k) k.cmdBrisiArtikle.PerformClick())
+    Ui.Answer(Function(k)
+                If Not SveOk Then Return False
+                k.Close()
+                Return True
+              End Function)
+    Pazi(AddressOf m.cmdKomande.PerformClick)
+    m.Close()
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.IsTrue(File.Exists(vPutArhiva & "\ik.sys"))
   End Sub
 End Class
