@@ -112,7 +112,7 @@ Public Class SaleTests
     F = New frmOsnovna
     Pazi(AddressOf F.Show)
     Aktiviraj(F)
-    Assert.That(Cekaj(Function() F.IsDisposed OrElse F.Text.Contains("Fiskalnog")), "the cash screen did not start a receipt")
+    Assert.That(Cekaj(Function() Not F.IsDisposed AndAlso F.Text.Contains("Fiskalnog")), "the cash screen did not start a receipt")
   End Sub
 
   ''' <summary>A key on the cash screen; the screen is active again after any window the key opened.</summary>
@@ -121,7 +121,7 @@ Public Class SaleTests
     If Not F.IsDisposed Then Aktiviraj(F)
   End Sub
 
-  ''' <summary>Rings up a code and, when it is known, the quantity.</summary>
+  ''' <summary>Rings up a known code with its quantity.</summary>
   Private Sub Kucaj(ByVal sifra As String, Optional ByVal kolicina As String = "1")
     F.T1.Text = sifra
     Tipka(F.T1, Keys.Enter)
@@ -177,13 +177,23 @@ Public Class SaleTests
     Return True
   End Function
 
-  Private Shared Function Broj(ByVal upit As String, ByVal ParamArray vrednosti() As Object) As Double
-    Return CDbl(TestBaza.Vrednost(upit, vrednosti))
+  Private Shared Function Broj(ByVal upit As String) As Double
+    Return CDbl(TestBaza.Vrednost(upit))
   End Function
 
   Private Shared Function Traka() As String
     Return If(File.Exists("/EVRILIX/TRAKA.TXT"), File.ReadAllText("/EVRILIX/TRAKA.TXT"), "")
   End Function
+
+  <Test>
+  Public Sub WithoutTheLinkTheCashScreenClosesAtOnce()
+    NijeOdgovarajucaGodina = True
+    F = New frmOsnovna
+    Ui.Click("OK")
+    Pazi(AddressOf F.Show)
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.IsTrue(F.IsDisposed)
+  End Sub
 
   <Test>
   Public Sub RingUp_UnknownCodeRefusedQuantitiesPriceAndPercentRunningTotal()
