@@ -1,0 +1,144 @@
+' The start and the login window (frmKasaMeni): its Load, its keys on T1/T2 and its buttons, on a data
+' folder made for each test, with the short date format kept in a file of the test (kernel32 stand-in).
+<TestFixture>
+Public Class StartTests
+  Private Meni As frmKasaMeni
+  Private Format As String
+
+  <SetUp>
+  Public Sub Pripremi()
+    TestBaza.Nova()
+    Format = Path.Combine(Path.GetTempPath(), "sshortdate-" & Guid.NewGuid().ToString("N"))
+    File.WriteAllText(Format, "dd.MM.yyyy" & vbLf)
+    Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", Format)
+  End Sub
+
+  <TearDown>
+  Public Sub Zatvori()
+    Ui.ClearAnswers()
+    If Meni IsNot Nothing AndAlso Not Meni.IsDisposed Then Meni.Close()
+    Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", Nothing)
+    File.Delete(Format)
+  End Sub
+
+  ''' <summary>Opens the main window as the program's start does: its Load runs.</summary>
+  Private Sub Otvori()
+    cnADONet1.Close()
+    Meni = New frmKasaMeni
+    Meni.Show()
+    Application.DoEvents()
+  End Sub
+
+  Private Function Sacuvan() As String
+    Return File.ReadAllText(Format).Trim()
+  End Function
+
+  <Test>
+  Public Sub Start_ReadsDatabaseAndParameters_ShowsLinkNotStarted_SetsShortDateFormat()
+    vTipKase = "" : Par3 = "" : vstrIME_FIRME = ""
+    Otvori()
+    Assert.AreEqual("\EVRILIX\KASA" & Now.Year & ".MDB", putD)
+    Assert.AreEqual("FP550", vTipKase)
+    Assert.AreEqual("KasaLink", Par3)
+    Assert.AreEqual("Prodavnica Primer", vstrIME_FIRME)
+    Assert.IsTrue(Meni.Label10.Visible, "Link nije startovan")
+    Assert.IsFalse(Meni.cmdKasa.Enabled)
+    Assert.IsFalse(Meni.cmdAdmin.Enabled)
+    Assert.AreEqual("M/d/yyyy", Sacuvan())
+    Assert.AreEqual("dd.MM.yyyy", StariFormatDatuma)
+  End Sub
+
+  <Test>
+  Public Sub Login_RightPairEnablesModules_WrongPairIsRefusedAndCleared()
+    Otvori()
+    Meni.T1.Text = "1"
+    Meni.T2.Text = "2"
+    Ui.Click("OK")
+    Ui.Key(Meni.T2, Keys.Enter)
+    Assert.AreEqual(0, Ui.Pending(), "message")
+    Assert.AreEqual("", Meni.T1.Text & Meni.T2.Text)
+    Assert.IsFalse(Meni.cmdKasa.Enabled)
+
+    Meni.T1.Text = "1"
+    Ui.Key(Meni.T1, Keys.Enter)
+    Meni.T2.Text = "1"
+    Ui.Key(Meni.T2, Keys.Enter)
+    For Each b As Button In {Meni.cmdKasa, Meni.cmdMaticne, Meni.cmdIzvestaji, Meni.cmdRazmena, Meni.cmdAdmin, Meni.cmdKraj}
+      Assert.IsTrue(b.Enabled, b.Name)
+    Next
+    StringAssert.StartsWith("Kasir :  1 ", Meni.Text)
+  End Sub
+
+  <Test>
+  Public Sub F8_YearBelow2012Refused_ExistingYearOpened()
+    File.Copy("/EVRILIX/KASA" & Now.Year & ".MDB", "/EVRILIX/KASA2015.MDB")
+    Sql("UPDATE KasaParametri SET TipKase = ?", "GP550")
+    Otvori()
+    Assert.AreEqual("GP550", vTipKase)
+
+    Meni.T1.Text = "2011"
+    Ui.Click("OK")
+    Ui.Key(Meni.T1, Keys.F8)
+    Assert.AreEqual(0, Ui.Pending(), "message")
+    Assert.AreEqual("\EVRILIX\KASA" & Now.Year & ".MDB", putD)
+
+    Meni.T1.Text = "2015"
+    Ui.Click("OK")
+    Ui.Key(Meni.T1, Keys.F8)
+    Assert.AreEqual(0, Ui.Pending(), "message")
+    Assert.AreEqual("\EVRILIX\KASA2015.MDB", putD)
+    Assert.AreEqual("FP550", vTipKase)
+    Assert.AreEqual("FP550", Vrednost("SELECT TipKase FROM KasaParametri"))
+    Assert.IsFalse(NijeOdgovarajucaGodina)
+    Assert.AreEqual("", Meni.T1.Text)
+  End Sub
+
+  <Test>
+  Public Sub NovaGodina_YesCopiesLastYearsEmptiesReceiptsAndCompacts()
+    Dim ova As String = "/EVRILIX/KASA" & Now.Year & ".MDB"
+    Dim prosla As String = "/EVRILIX/KASA" & (Now.Year - 1) & ".MDB"
+    For Each t As String In {"KasaRacun", "KasaRacunRadni", "KasaRacunOdlozeni"}
+      Sql("INSERT INTO " & t & " (BrojRacuna, BrojStavke, SifraArtikla) VALUES (1, 1, 'A1')")
+    Next
+    Sql("INSERT INTO KasaCenovnikUlaz (Sifra, Naziv) VALUES ('A1', 'Artikal')")
+    Sql("INSERT INTO Nalepnice (Sifra, Naziv) VALUES ('A1', 'Artikal')")
+    cnADONet1.Close()
+    File.Move(ova, prosla)
+
+    Ui.Click("Yes")
+    Ui.Click("OK")
+    Otvori()
+    Assert.AreEqual(0, Ui.Pending(), "messages")
+    Assert.IsTrue(Meni.IsDisposed, "closed for a new login")
+    Assert.IsTrue(File.Exists(ova))
+    Assert.IsFalse(File.Exists(ova & ".COPY"))
+    Assert.AreEqual(1, Directory.GetFiles("/EVRILIX", "KASA" & Now.Year & "_*").Length, "copy before compacting")
+
+    putD = "\EVRILIX\KASA" & Now.Year & ".MDB"
+    OtvoriBazu()
+    For Each t As String In {"KasaRacun", "KasaRacunRadni", "KasaCenovnikUlaz", "Nalepnice", "KasaRacunOdlozeni"}
+      Assert.AreEqual(0, Vrednost("SELECT COUNT(*) FROM " & t), t)
+    Next
+    Assert.AreEqual(1, Vrednost("SELECT COUNT(*) FROM MatKasira"))
+    cnADONet1.Close()
+    putD = "\EVRILIX\KASA" & (Now.Year - 1) & ".MDB"
+    OtvoriBazu()
+    Assert.AreEqual(1, Vrednost("SELECT COUNT(*) FROM KasaRacun"), "last year's kept")
+  End Sub
+
+  <Test>
+  Public Sub Exit_ByCmdKrajAndByEsc_RestoresShortDateFormat()
+    Otvori()
+    Assert.AreEqual("M/d/yyyy", Sacuvan())
+    Meni.cmdKraj.PerformClick()
+    Application.DoEvents()
+    Assert.IsTrue(Meni.IsDisposed)
+    Assert.AreEqual("dd.MM.yyyy", Sacuvan())
+
+    Otvori()
+    Assert.AreEqual("M/d/yyyy", Sacuvan())
+    Ui.Key(Meni.T1, Keys.Escape)
+    Assert.IsTrue(Meni.IsDisposed)
+    Assert.AreEqual("dd.MM.yyyy", Sacuvan())
+  End Sub
+End Class
