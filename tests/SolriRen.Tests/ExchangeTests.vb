@@ -20,7 +20,7 @@ Public Class ExchangeTests
     Return put
   End Function
 
-  Private Shared Function Gornji() As Form
+  Friend Shared Function Gornji() As Form
     Dim g As Form = Nothing
     For Each f As Form In Application.OpenForms
       If f.Modal AndAlso f.Visible Then g = f
@@ -177,6 +177,28 @@ Public Class ExchangeTests
     Dim t As DataTable = f.DataGridView1.DataSource
     Assert.AreEqual("A1/" & ProveraNaziva("Hleb", "kom") & "/55.5/50", String.Join("/", t.Rows(0).ItemArray))
     Assert.AreEqual(1, t.Rows.Count)
+    f.Close()
+  End Sub
+
+  <Test>
+  Public Sub Cenovnik_AltF2_FindsAWholesaleArticleAndFillsItsFields()
+    vKasaVeleprodaja = 1
+    Racunovodstvo(Par5, "INSERT INTO MatArtikla (Firma, Sifra, Naziv, Jm, Tb) VALUES (0, 'W1', 'Sok od jabuke', 'l', '2'), (3, 'W1', 'Drugi', 'kom', '1');")
+    Dim f As New frmKasaCenovnik, nadjeno As String = Nothing
+    f.Show()
+    ' Alt held at F2 (My.Computer.Keyboard.AltKeyDown cannot be faked here), then the same lookup from a double click.
+    GetType(frmKasaCenovnik).GetField("TraziIz", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
+    Ui.Answer(Function(lista)
+                Dim t As DataTable = CType(lista.Controls("DataGridView1"), DataGridView).DataSource
+                nadjeno = t.Rows.Count & " " & t.Rows(0)!Naziv
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {New KeyEventArgs(Keys.Enter)})
+                Return True
+              End Function)
+    GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.T1, {New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+    Assert.AreEqual("W1", f.T1.Text)
+    Ui.Key(f.T1, Keys.Enter)
+    Assert.AreEqual("2 Drugi", nadjeno)
+    Assert.AreEqual("Sok od jabuke|l|2|1340", String.Join("|", f.T2.Text, f.T3.Text, f.T4.Text, f.T5.Text))
     f.Close()
   End Sub
 End Class
