@@ -62,10 +62,13 @@ Public Class ScreenTests
     a.cmdParametri.PerformClick()
     Assert.AreEqual(0, Ui.Pending())
 
-    strSifra_cit = "1"
-    FirmaCit()
-    Assert.AreEqual("Nova Firma", strNaziv_cit)
-    Assert.AreEqual("40", Vrednost("SELECT Par2 FROM KasaParametri WHERE RedniBroj= 1"))
+    ' What the main window's start reads.
+    vstrIME_FIRME = "" : Par2 = ""
+    Using meni As New frmKasaMeni
+      GetType(frmKasaMeni).GetMethod("Parametri", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(meni, Nothing)
+    End Using
+    Assert.AreEqual("Nova Firma", vstrIME_FIRME)
+    Assert.AreEqual("40", Par2)
     strSifra_cit = "1"
     TbCit()
     Assert.AreEqual(18, Zpp)
@@ -87,13 +90,17 @@ Public Class ScreenTests
   End Sub
 
   <Test>
-  Public Sub MatKomitent_AddedCustomerIsFoundByKomitentCit()
+  Public Sub Maticne_CustomerAddedIsFoundByKomitentCit()
+    Dim m As New frmKasaMaticne
+    m.Show()
     Uredi(Of frmMatKomitent)(Sub(t)
                                Dim r As DataRow = t.NewRow
                                r("Sifra") = 77 : r("Naziv") = "Kupac" : r("Mesto") = "Novi Sad" : r("PDV") = "NE" : r("PIB") = "123"
                                t.Rows.Add(r)
                              End Sub)
-    Call New frmMatKomitent().ShowDialog()
+    m.cmdKomitenti.PerformClick()
+    Assert.AreEqual(0, Ui.Pending())
+    m.Close()
     strSifra_cit = "77"
     KomitentCit()
     Assert.IsTrue(booPostoji_cit)
@@ -214,5 +221,74 @@ Public Class ScreenTests
     Assert.AreEqual(60, Vrednost("SELECT Cena FROM KasaCenovnik WHERE Sifra = '101'"))
     Assert.AreEqual("V7", Vrednost("SELECT SifraUVel FROM KasaCenovnik WHERE Sifra = '101'"))
     p.Close()
+  End Sub
+
+  ''' <summary>Types the fields of the price list from T2 on, each with Enter, as far as T22 (which saves).</summary>
+  Private Shared Sub Polja(ByVal c As frmKasaCenovnik, ByVal ParamArray tekstovi() As String)
+    For i As Integer = 2 To 22
+      Dim t As TextBox = c.Controls.Find("T" & i, True)(0)
+      If i - 2 < tekstovi.Length Then t.Text = tekstovi(i - 2)
+      Ui.Key(t, Keys.Enter)
+    Next
+  End Sub
+
+  <Test>
+  Public Sub Cenovnik_FromMaticne_AddRefuseRenameChangePriceDelete_HcpKasaGetsEachArticle()
+    Dim m As New frmKasaMaticne
+    m.Show()
+    Ui.Answer(Function(f)
+                If TypeOf f IsNot frmKasaCenovnik Then Return False
+                f.Close()
+                Return True
+              End Function)
+    m.cmdCenovnik.PerformClick()
+    Assert.AreEqual(0, Ui.Pending())
+    m.Close()
+
+    vTipKase = "HCPKasa"
+    Dim c As New frmKasaCenovnik
+    c.Show()
+    Assert.IsTrue(c.cmdPosaljiUKasu.Visible)
+    ' The articles files the register was given since the last look.
+    Dim Artikal = Function()
+                    Dim tekst As String = ""
+                    For Each f As String In Directory.GetFiles(vPutKa, "ART_*.XML")
+                      tekst &= File.ReadAllText(f)
+                      File.Delete(f)
+                    Next
+                    Return tekst
+                  End Function
+    c.T1.Text = "300"
+    Ui.Key(c.T1, Keys.Enter)
+    Polja(c, "Sok", "kom", "1", "1320", "", "", "99.5")
+    Assert.AreEqual(99.5, Vrednost("SELECT Cena FROM KasaCenovnik WHERE Sifra = '300'"))
+    Assert.AreEqual("Sok :kom", Vrednost("SELECT Naziv FROM KasaCenovnik WHERE Sifra = '300'"))
+    StringAssert.Contains("PLU='300' DESC='Sok :kom' VAT='3' BCR='-1' PRC='9950' DEP='0' MES='0' AMN='0' CMD='N'", Artikal())
+
+    c.T1.Text = "300"
+    Ui.Key(c.T1, Keys.Enter)
+    Assert.AreEqual("Sok", c.T2.Text)
+    c.T2.Text = "Sokic"
+    Ui.Key(c.T2, Keys.Enter)
+    Assert.AreEqual("Sok", c.T2.Text) ' a stored article's name is restored
+    Assert.IsFalse(c.T3.Enabled)
+    Polja(c, "Sok", "kom", "1", "1320", "", "", "120")
+    Assert.AreEqual(120, Vrednost("SELECT Cena FROM KasaCenovnik WHERE Sifra = '300'"))
+    StringAssert.Contains("PRC='12000' DEP='0' MES='0' AMN='0' CMD='P'", Artikal())
+
+    c.T1.Text = "300"
+    Ui.Key(c.T1, Keys.Enter)
+    Ui.Click("No")
+    Ui.Key(c.T2, Keys.F11)
+    Assert.AreEqual(1, Vrednost("SELECT COUNT(*) FROM KasaCenovnik"))
+    Assert.AreEqual("", Artikal())
+    c.T1.Text = "300"
+    Ui.Key(c.T1, Keys.Enter)
+    Ui.Click("Yes")
+    Ui.Key(c.T2, Keys.F11)
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.AreEqual(0, Vrednost("SELECT COUNT(*) FROM KasaCenovnik"))
+    StringAssert.Contains("CMD='D'", Artikal())
+    c.Close()
   End Sub
 End Class
