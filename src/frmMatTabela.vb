@@ -12,7 +12,9 @@ Public Class frmMatTabela
     End Property
 
     Private Sub frmMatTabela_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        CitajTabelu1(myTable1, "SELECT * FROM " & ImeTabele, " ")
+        ' The SS pair, which no other screen holds: the customers open from an invoice in the
+        ' middle of a sale, whose lines are saved through myAdapter1.
+        CitajTabeluSS(myTable1, "SELECT * FROM " & ImeTabele, " ")
         DataGridView1.DataSource = myTable1
     End Sub
 
@@ -20,9 +22,12 @@ Public Class frmMatTabela
         DataGridView1.EndEdit()
         ' A row typed into the grid's new row is in the table only once its edit ends.
         If DataGridView1.IsCurrentRowDirty Then BindingContext(myTable1).EndCurrentEdit()
-        FizickiUpis(myTable1)
-        ' Read again after a good save, so that the keys the database gave new rows are in the grid.
-        If myTable1.GetChanges() Is Nothing Then CitajTabelu1(myTable1, "SELECT * FROM " & ImeTabele, " ")
+        Try
+            myAdapterSS.Update(myTable1)
+            CitajTabeluSS(myTable1, "SELECT * FROM " & ImeTabele, " ")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "GRESKA", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     Private Sub cmdKraj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKraj.Click

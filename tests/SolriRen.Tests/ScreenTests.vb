@@ -106,6 +106,19 @@ Public Class ScreenTests
     Assert.IsTrue(booPostoji_cit)
     Assert.AreEqual("Kupac", strNaziv_cit)
     Assert.AreEqual("NE", vstrPDV_KOMITENTA)
+    ' A second customer under the same code is refused with the database's message.
+    Dim k As New frmMatKomitent
+    k.Show()
+    CType(k.DataGridView1.DataSource, DataTable).Rows.Add(77, "Drugi")
+    Dim naslov As String = ""
+    Ui.Answer(Function(f)
+                naslov = f.Text
+                Return Ui.ClickIn(f, "OK")
+              End Function)
+    k.cmdUpisi.PerformClick()
+    Assert.AreEqual("GRESKA", naslov)
+    Assert.AreEqual("Kupac", Vrednost("SELECT Naziv FROM MatKomitent WHERE Sifra = 77"))
+    k.Close()
   End Sub
 
   <Test>
