@@ -1,7 +1,8 @@
+Imports System.Reflection
 Imports CrystalDecisions.Windows.Forms
 
-' Reports: the periodic reports (frmPeriodicniIzvestaj by TipK), the receipt state, and the reports
-' shown in frmIzvestaj and printed from it (price list, labels).
+' Reports, opened from their menus: the periodic reports (frmPeriodicniIzvestaj by TipK), the receipt
+' state, and the reports shown in frmIzvestaj and printed from it (invoice, price list, labels).
 <TestFixture>
 Public Class ReportTests
 
@@ -10,15 +11,14 @@ Public Class ReportTests
     TestBaza.Nova()
   End Sub
 
-  ''' <summary>One line of a saved receipt: an item (below 1000) at a price under its list price, or a payment row (amount in Cena).</summary>
+  ''' <summary>One line of a saved receipt: an item (below 1000) sold at cena against its list price, or a control or payment row (amount in Cena).</summary>
   Private Shared Sub Stavka(ByVal racun As Integer, ByVal stavka As Integer, ByVal datum As Date, ByVal sifra As String, ByVal naziv As String,
                             ByVal kolicina As Double, ByVal cenaPre As Double, ByVal cena As Double, Optional ByVal stanje As Integer = 0, Optional ByVal faktura As Integer = 0)
-    Dim popust As Double = kolicina * (cenaPre - cena)
-    Sql("INSERT INTO KasaRacun (BrojRacuna, BrojStavke, DatumRacuna, SifraArtikla, NazivArtikla, Cena, Kolicina, Vrednost, PopustProcenat, PopustVrednost, CenaPrePopusta, IndikatorCekanja, BrojFakture) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-        racun, stavka, datum, sifra, naziv, cena, kolicina, kolicina * cena, If(cenaPre = 0, 0, (cenaPre - cena) / cenaPre * 100), popust, cenaPre, stanje, faktura)
+    Sql("INSERT INTO KasaRacun (BrojRacuna, BrojStavke, DatumRacuna, SifraArtikla, NazivArtikla, Cena, Kolicina, Vrednost, PopustProcenat, PopustVrednost, CenaPrePopusta, IndikatorCekanja, BrojFakture, SifraKomitenta, BrojNaseKartice, ValutaPlacanja, BrojFiskala, Konto) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 0, 0, ?, 0, '')",
+        racun, stavka, datum, sifra, naziv, cena, kolicina, kolicina * cena, If(cenaPre = 0, 0, (cenaPre - cena) / cenaPre * 100), kolicina * (cenaPre - cena), cenaPre, stanje, faktura, New Date(2001, 1, 1))
   End Sub
 
-  ''' <summary>Receipts of yesterday and today, one of today cancelled (9) and one ten days old.</summary>
+  ''' <summary>Receipts of yesterday and today (2 with an invoice), one of today cancelled (9) and one ten days old.</summary>
   Private Shared Sub Racuni()
     Dim danas As Date = Today.AddHours(9), juce As Date = Today.AddDays(-1).AddHours(23)
     Stavka(1, 1, danas, "A1", "Hleb", 2, 100, 100)
@@ -36,66 +36,118 @@ Public Class ReportTests
     Stavka(5, 2003, Today.AddDays(-10), "PAY_CASH", "", 0, 0, 700)
   End Sub
 
-  ''' <summary>The rows of a grid's table, a date as its day from today (D-1, D0).</summary>
-  Private Shared Function Redovi(ByVal t As DataTable) As String
-    Dim l As New List(Of String)
-    For Each r As DataRow In t.Rows
-      l.Add(String.Join(" ", Array.ConvertAll(r.ItemArray, Function(v) If(TypeOf v Is Date, "D" & (CDate(v).Date - Today).Days, CStr(v)))))
-    Next
-    Return String.Join("; ", l)
+  ''' <summary>A key on a control, without Ui.Key's DoEvents (inside an answer that would run the answer again).</summary>
+  Private Shared Sub Tipka(ByVal ctl As Control, ByVal k As Keys)
+    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
+  End Sub
+
+  ''' <summary>Queues the answer for the next window of type T on top; it runs from the message loop, so that
+  ''' the windows it opens are answered in turn.</summary>
+  Private Shared Sub Na(Of T As Form)(ByVal posao As Action(Of T))
+    Ui.Answer(Function(f)
+                Dim g As Form = ExchangeTests.Gornji()
+                If Not TypeOf g Is T Then Return False
+                g.BeginInvoke(New Action(Sub() posao(DirectCast(g, T))))
+                Return True
+              End Function)
+  End Sub
+
+  ''' <summary>Queues the answer for the report window that the next click opens: keeps its text, prints it, Esc.</summary>
+  Private Shared Function Izvestaj() As Func(Of String)
+    Dim tekst As String = Nothing
+    Na(Of frmIzvestaj)(Sub(r)
+                         tekst = r.CrystalReportViewer1.Controls(0).Text
+                         r.Button1.PerformClick()
+                         Tipka(r.CrystalReportViewer1, Keys.Escape)
+                       End Sub)
+    Return Function() tekst
   End Function
 
-  <TestCase(1, "D-1 1 270 30; D0 2 345 5")>
-  <TestCase(2, "1 D0 100 0 145; 2 D0 0 100 0; 3 D-1 0 0 270")>
-  <TestCase(3, "A1 Hleb 6 570; B2 Mleko 1 45")>
-  <TestCase(4, "D-1 0 0 270; D0 100 100 145")>
-  <TestCase(5, "1 B2 Mleko 1 50 45 10 5; 3 A1 Hleb 3 100 90 10 30")>
-  <TestCase(6, "A1 Hleb 100 90 3 30; B2 Mleko 50 45 1 5")>
-  <TestCase(7, "D-1 A1 Hleb 3 270; D0 A1 Hleb 2 200; D0 B2 Mleko 1 45")>
-  Public Sub PeriodicniIzvestaj_ByTipK_ReceiptsOfThePeriodNotCancelled(ByVal tip As Integer, ByVal ocekivano As String)
+  ''' <summary>The receipts that the receipts list shows.</summary>
+  Private Shared Function Lista() As String
+    TipDok = 0
+    Dim l As New frmGridDok
+    l.Show()
+    GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+    Dim s As String = String.Join(" ", l.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+    l.Close()
+    Return s
+  End Function
+
+  <TestCase("cmdPeriodicni", "D-1 1 270 30; D0 2 345 5")>
+  <TestCase("cmdSpecifikacija", "1 D0 100 0 145; 2 D0 0 100 0; 3 D-1 0 0 270")>
+  <TestCase("cmdPrometPoArtiklu", "A1 Hleb 6 570; B2 Mleko 1 45")>
+  <TestCase("cmdSpecDnevniIzvestaj", "D-1 0 0 270; D0 100 100 145")>
+  <TestCase("cmdSpecPopusta", "1 B2 Mleko 1 50 45 10 5; 3 A1 Hleb 3 100 90 10 30")>
+  <TestCase("cmdGenerisiNivelaciju", "A1 Hleb 100 90 3 30; B2 Mleko 50 45 1 5")>
+  <TestCase("cmdGenerisiIntRacun", "D-1 A1 Hleb 3 270; D0 A1 Hleb 2 200; D0 B2 Mleko 1 45")>
+  Public Sub PeriodicniIzvestaj_FromItsButton_ReceiptsOfThePeriodNotCancelled(ByVal dugme As String, ByVal ocekivano As String)
     Racuni()
-    TipK = tip
-    Dim f As New frmPeriodicniIzvestaj
-    f.Show()
-    Assert.AreEqual(Today, f.DateTimePicker2.Value.Date)
-    f.DateTimePicker1.Value = Today.AddDays(-1)
-    f.cmdPrikazi.PerformClick()
-    Assert.AreEqual(ocekivano, Redovi(CType(f.DataGridView1.DataSource, DataTable)))
-    Ui.Key(f, Keys.Escape)
-    Assert.IsTrue(f.IsDisposed)
+    ' SPECIFIKACIJA is in the receipts list, the others in the reports menu.
+    TipDok = 0
+    Dim meni As Form = If(dugme = "cmdSpecifikacija", New frmGridDok, CType(New frmKasaIzvestaj, Form))
+    meni.Show()
+    Dim redovi As New List(Of String), doDatuma As Date
+    Na(Of frmPeriodicniIzvestaj)(Sub(p)
+                                   doDatuma = p.DateTimePicker2.Value.Date
+                                   p.DateTimePicker1.Value = Today.AddDays(-1)
+                                   p.cmdPrikazi.PerformClick()
+                                   ' A date shows as its day from today (D-1, D0).
+                                   For Each r As DataRow In CType(p.DataGridView1.DataSource, DataTable).Rows
+                                     redovi.Add(String.Join(" ", Array.ConvertAll(r.ItemArray, Function(v) If(TypeOf v Is Date, "D" & (CDate(v).Date - Today).Days, CStr(v)))))
+                                   Next
+                                   Tipka(p, Keys.Escape)
+                                 End Sub)
+    CType(meni.Controls(dugme), Button).PerformClick()
+    meni.Close()
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.AreEqual(Today, doDatuma)
+    Assert.AreEqual(ocekivano, String.Join("; ", redovi))
   End Sub
 
   <Test>
-  Public Sub RacunProStanje_CancelsAndRestoresAllRows_RefusesOtherStatesAndUnknownReceipts()
+  Public Sub RacunProStanje_CancelledAndRestoredOnAllRows_SeenInTheReceiptsList_OtherStatesAndUnknownReceiptsRefused()
     Racuni()
-    Dim f As New frmKasaRacunProStanje
-    f.Show()
-    Dim Stanja = Function() String.Join(",", Array.ConvertAll(Of DataRow, String)(Tabela("SELECT IndikatorCekanja FROM KasaRacun WHERE BrojRacuna = 1").Select(), Function(r) CStr(r(0))))
-    f.T0.Text = "1"
-    Ui.Key(f.T0, Keys.Enter)
-    Assert.AreEqual("0", f.T1.Text)
-    Assert.IsFalse(f.T0.Enabled)
-    f.T1.Text = "5"
-    Ui.Key(f.T1, Keys.Enter)
-    Assert.AreEqual("0,0,0,0,0", Stanja())
-    f.T1.Text = "9"
-    Ui.Key(f.T1, Keys.Enter)
+    Dim meni As New frmKasaIzvestaj
+    meni.Show()
+    Dim Stanja = Function() String.Join(",", Tabela("SELECT IndikatorCekanja FROM KasaRacun WHERE BrojRacuna = 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+    Dim procitano As New List(Of String)
+    Na(Of frmKasaRacunProStanje)(Sub(s)
+                                   s.T0.Text = "1"
+                                   Tipka(s.T0, Keys.Enter)
+                                   procitano.Add(s.T1.Text & s.T0.Enabled)
+                                   s.T1.Text = "9"
+                                   Tipka(s.T1, Keys.Enter)
+                                   Tipka(s.T0, Keys.Escape)
+                                 End Sub)
+    meni.cmdRacunStanje.PerformClick()
     Assert.AreEqual("9,9,9,9,9", Stanja())
-    Assert.IsTrue(f.T0.Enabled)
-    ' The receipts list leaves it out now.
-    Assert.AreEqual(0, Tabela("SELECT KasaRacun.BrojRacuna FROM KasaRacun WHERE KasaRacun.BrojStavke < 1000 AND KasaRacun.IndikatorCekanja <> 9 AND BrojRacuna = 1").Rows.Count)
-    Ui.Key(f.T0, Keys.Enter)
-    Assert.AreEqual("9", f.T1.Text)
-    f.T1.Text = "0"
-    Ui.Key(f.T1, Keys.Enter)
-    Assert.AreEqual("0,0,0,0,0", Stanja())
-    Ui.Click("OK")
-    f.T0.Text = "77"
-    Ui.Key(f.T0, Keys.Enter)
+    Assert.AreEqual("5 3 2", Lista())
+
+    Na(Of frmKasaRacunProStanje)(Sub(s)
+                                   s.T0.Text = "1"
+                                   Tipka(s.T0, Keys.Enter)
+                                   procitano.Add(s.T1.Text)
+                                   s.T1.Text = "5"
+                                   Tipka(s.T1, Keys.Enter)
+                                   procitano.Add(Stanja() & s.T1.Enabled)
+                                   s.T1.Text = "0"
+                                   Tipka(s.T1, Keys.Enter)
+                                   s.T0.Text = "77"
+                                   Tipka(s.T0, Keys.Enter)
+                                   procitano.Add(s.T1.Enabled.ToString())
+                                   Tipka(s.T0, Keys.Escape)
+                                 End Sub)
+    Ui.Answer(Function(f)
+                Dim g As Form = ExchangeTests.Gornji()
+                Return g IsNot f AndAlso Ui.ClickIn(g, "OK")
+              End Function)
+    meni.cmdRacunStanje.PerformClick()
+    meni.Close()
     Assert.AreEqual(0, Ui.Pending())
-    Assert.IsFalse(f.T1.Enabled)
-    Ui.Key(f.T0, Keys.Escape)
-    Assert.IsTrue(f.IsDisposed)
+    Assert.AreEqual("0False|9|9,9,9,9,9True|False", String.Join("|", procitano))
+    Assert.AreEqual("0,0,0,0,0", Stanja())
+    Assert.AreEqual("5 3 2 1", Lista())
   End Sub
 
   Private Shared Function Tabela(ByVal upit As String) As DataTable
@@ -104,70 +156,95 @@ Public Class ReportTests
     Return t
   End Function
 
-  ''' <summary>Queues the answer for the report window that the next key opens: keeps its text, prints it and closes it.</summary>
-  Private Shared Function Izvestaj() As Func(Of String)
-    Dim tekst As String = Nothing
-    Ui.Answer(Function(f)
-                For Each r As frmIzvestaj In Application.OpenForms.OfType(Of frmIzvestaj)()
-                  tekst = r.CrystalReportViewer1.Controls(0).Text
-                  r.Button1.PerformClick()
-                  r.Close()
-                  Return True
-                Next
-                Return False
-              End Function)
-    Return Function() tekst
-  End Function
+  <Test>
+  Public Sub Faktura_StandardAnd104_ItemsOfTheReceiptWithTheNote_ShownAndPrinted()
+    Racuni()
+    Sql("DELETE FROM KasaRacun WHERE BrojRacuna <> 1")
+    Dim meni As New frmKasaIzvestaj
+    meni.Show()
+    Dim standardna As Func(Of String) = Nothing, sa104 As Func(Of String) = Nothing
+    Na(Of frmGridDok)(Sub(l)
+                        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+                        Na(Of frmFaktura)(Sub(fa)
+                                            fa.T6.Text = "Isporuka do 5."
+                                            standardna = Izvestaj()
+                                            fa.cmdStampaj.PerformClick()
+                                            TipFakture = 104
+                                            sa104 = Izvestaj()
+                                            fa.cmdStampaj.PerformClick()
+                                            Tipka(fa.cmdKraj, Keys.Escape)
+                                          End Sub)
+                        l.cmdStampa.PerformClick()
+                        Tipka(l, Keys.Escape)
+                      End Sub)
+    meni.cmdRacuni.PerformClick()
+    meni.Close()
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.AreEqual(String.Join(vbCrLf, "rptFaktura", "Proba: Isporuka do 5.", "",
+                                "SifraArtikla  NazivArtikla  Kolicina    Cena  Vrednost  ",
+                                "A1            Hleb              2.00  100.00    200.00  ",
+                                "B2            Mleko             1.00   45.00     45.00  "), standardna())
+    Assert.AreEqual(String.Join(vbCrLf, "rptFaktura104", "Proba: Isporuka do 5.", "",
+                                "SifraArtikla  NazivArtikla  Kolicina  CenaPrePopusta  PopustProcenat  PopustVrednost    Cena  Vrednost  ",
+                                "A1            Hleb              2.00          100.00            0.00            0.00  100.00    200.00  ",
+                                "B2            Mleko             1.00           50.00           10.00            5.00   45.00     45.00  "), sa104())
+    Assert.AreEqual(standardna() & vbCrLf & sa104() & vbCrLf, File.ReadAllText(CrystalReportViewer.PrinterFile))
+  End Sub
 
   <Test>
   Public Sub StampaCenovnika_SortedByName_ShownAndPrinted()
     Sql("INSERT INTO KasaCenovnik (Sifra, Naziv, Jm, Tarifa, Cena) VALUES ('1', 'Sok', 'kom', '1', 120), ('2', 'Hleb', 'kom', '1', 55.5), ('3', 'Mleko', 'l', '2', 99)")
-    Dim f As New frmKasaCenovnik
-    f.Show()
-    Ui.Answer(Function(u)
-                u.BeginInvoke(Sub() CType(u, frmStampaCenaUpit).RB2.PerformClick())
-                Return True
-              End Function)
-    Dim tekst = Izvestaj()
-    Ui.Answer(Function(u)
-                u.Close()
-                Return True
-              End Function)
-    f.cmdStampaj.PerformClick()
+    Dim meni As New frmKasaMaticne
+    meni.Show()
+    Dim tekst As Func(Of String) = Nothing
+    Na(Of frmKasaCenovnik)(Sub(c)
+                             Na(Of frmStampaCenaUpit)(Sub(u)
+                                                        tekst = Izvestaj()
+                                                        u.RB2.PerformClick()
+                                                        Tipka(u, Keys.Escape)
+                                                      End Sub)
+                             c.cmdStampaj.PerformClick()
+                             c.Close()
+                           End Sub)
+    meni.cmdCenovnik.PerformClick()
+    meni.Close()
     Assert.AreEqual(0, Ui.Pending())
-    Dim redovi = tekst().Split({vbCrLf}, StringSplitOptions.None)
-    Assert.AreEqual("rptCenovnik", redovi(0))
-    Assert.AreEqual("Sifra  Naziv  Jm   Tarifa    Cena  ", redovi(2))
-    Assert.AreEqual("2      Hleb   kom  1        55.50  ", redovi(3))
-    StringAssert.StartsWith("3      Mleko", redovi(4))
-    StringAssert.StartsWith("1      Sok", redovi(5))
+    Assert.AreEqual(String.Join(vbCrLf, "rptCenovnik", "",
+                                "Sifra  Naziv  Jm   Tarifa    Cena  ",
+                                "2      Hleb   kom  1        55.50  ",
+                                "3      Mleko  l    2        99.00  ",
+                                "1      Sok    kom  1       120.00  "), tekst())
     Assert.AreEqual(tekst() & vbCrLf, File.ReadAllText(CrystalReportViewer.PrinterFile))
-    f.Close()
   End Sub
 
   <Test>
   Public Sub StampaNalepnica_OfTheLastDate_ThenOfADateAndCode_ListedShownAndPrinted()
     Dim juce As Date = Today.AddDays(-1)
     Sql("INSERT INTO Nalepnice (Datum, Sifra, Naziv, Cena) VALUES (?, 'A1', 'Hleb', 100), (?, 'B2', 'Mleko', 50), (?, 'A1', 'Hleb', 110)", juce, juce, Today)
-    Dim f As New frmStampaNalepnice
-    f.Show()
-    Assert.AreEqual(Today, f.DateTimePicker1.Value)
-    Dim tekst = Izvestaj()
-    f.cmdStampaj.PerformClick()
-    StringAssert.Contains("110.00", tekst())
-    StringAssert.DoesNotContain("Mleko", tekst())
-
-    f.T0.Text = "A1"
-    f.DateTimePicker1.Value = juce
-    GetType(DateTimePicker).GetMethod("OnCloseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DateTimePicker1, {EventArgs.Empty})
-    Assert.AreEqual(1, f.DataGridView1.Rows.Count)
-    tekst = Izvestaj()
-    f.cmdStampaj.PerformClick()
-    Dim redovi = tekst().Split({vbCrLf}, StringSplitOptions.None)
-    Assert.AreEqual(4, redovi.Length)
-    StringAssert.StartsWith(juce.ToShortDateString() & "  A1     Hleb", redovi(3))
-    StringAssert.EndsWith("100.00  ", redovi(3))
-    StringAssert.EndsWith(tekst() & vbCrLf, File.ReadAllText(CrystalReportViewer.PrinterFile))
-    f.Close()
+    Dim meni As New frmKasaIzvestaj
+    meni.Show()
+    Dim poslednji As Func(Of String) = Nothing, saSifrom As Func(Of String) = Nothing
+    Dim datum As Date, redova As Integer
+    Na(Of frmStampaNalepnice)(Sub(n)
+                                datum = n.DateTimePicker1.Value
+                                poslednji = Izvestaj()
+                                n.cmdStampaj.PerformClick()
+                                n.T0.Text = "A1"
+                                n.DateTimePicker1.Value = juce
+                                GetType(DateTimePicker).GetMethod("OnCloseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(n.DateTimePicker1, {EventArgs.Empty})
+                                redova = n.DataGridView1.Rows.Count
+                                saSifrom = Izvestaj()
+                                n.cmdStampaj.PerformClick()
+                                n.cmdKraj.PerformClick()
+                              End Sub)
+    meni.cmdNalepnice.PerformClick()
+    meni.Close()
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.AreEqual(Today, datum)
+    Assert.AreEqual(1, redova)
+    Dim Nalepnica = Function(d As Date, cena As String) String.Join(vbCrLf, "rptDeklaracija", "", "Datum".PadRight(d.ToShortDateString().Length) & "  Sifra  Naziv    Cena  ", d.ToShortDateString() & "  A1     Hleb   " & cena & "  ")
+    Assert.AreEqual(Nalepnica(Today, "110.00"), poslednji())
+    Assert.AreEqual(Nalepnica(juce, "100.00"), saSifrom())
+    Assert.AreEqual(poslednji() & vbCrLf & saSifrom() & vbCrLf, File.ReadAllText(CrystalReportViewer.PrinterFile))
   End Sub
 End Class
