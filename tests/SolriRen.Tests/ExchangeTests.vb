@@ -20,14 +20,6 @@ Public Class ExchangeTests
     Return put
   End Function
 
-  Friend Shared Function Gornji() As Form
-    Dim g As Form = Nothing
-    For Each f As Form In Application.OpenForms
-      If f.Modal AndAlso f.Visible Then g = f
-    Next
-    Return g
-  End Function
-
   ''' <summary>Opens the dialog of a RAZMENA button as the user does and clicks its Prenesi; the messages it
   ''' gives are answered OK and their captions kept in Poruke; then Esc. Gives the dialog's Label1.</summary>
   Private Function Prenesi(ByVal dugme As Func(Of frmRazmenaPodataka, Button)) As String
@@ -45,7 +37,7 @@ Public Class ExchangeTests
                 Return True
               End Function)
     Ui.Answer(Function(f)
-                Dim g As Form = Gornji()
+                Dim g As Form = Ui.Top()
                 If g IsNot dlg Then
                   Poruke.Add(g.Text)
                   Ui.ClickIn(g, "OK")
@@ -53,9 +45,7 @@ Public Class ExchangeTests
                 End If
                 If Not gotovo Then Return False
                 rezultat = dlg.Controls("Label1").Text
-                ' Esc as Ui.Key raises it, but without DoEvents: a modal form that closes inside
-                ' DoEvents leaves its ShowDialog waiting under Mono.
-                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {New KeyEventArgs(Keys.Escape)})
+                Ui.KeyIn(dlg, Keys.Escape)
                 Return True
               End Function)
     dugme(meni).PerformClick()
@@ -191,7 +181,7 @@ Public Class ExchangeTests
     Ui.Answer(Function(lista)
                 Dim t As DataTable = CType(lista.Controls("DataGridView1"), DataGridView).DataSource
                 nadjeno = t.Rows.Count & " " & t.Rows(0)!Naziv
-                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {New KeyEventArgs(Keys.Enter)})
+                Ui.KeyIn(lista, Keys.Enter)
                 Return True
               End Function)
     GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.T1, {New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})

@@ -15,19 +15,14 @@ Public Class ReceiptTests
     Sql("INSERT INTO MatKomitent (Sifra, Naziv, Adresa, Mesto, PDV, PIB, Tel, Tel3, Tel4) VALUES (7, 'Kupac doo', 'Glavna 5', 'Novi Sad', 'DA', '100', '021111', '063222', '064333')")
   End Sub
 
-  ''' <summary>A key as Ui.Key raises it, without DoEvents: inside a modal window's answer that would run the answer again.</summary>
-  Private Shared Sub Tipka(ByVal ctl As Control, ByVal k As Keys)
-    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
-  End Sub
-
   ''' <summary>Opens the receipt as the user does: its row in the receipts list, then OTVORI. posao runs on frmFaktura
   ''' from the message loop, so that the windows it opens are answered by naGornjem, in order.</summary>
   Private Shared Sub Otvori(ByVal posao As Action(Of frmFaktura), ByVal ParamArray naGornjem() As Action(Of Form))
     TipDok = 0
     Dim lista As New frmGridDok
     lista.Show()
-    ' Activated, as a window manager's focus raises it (Xvfb has none), fills the list.
-    GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {EventArgs.Empty})
+    ' Activated fills the list.
+    Ui.Activate(lista)
     lista.DataGridView1.CurrentCell = lista.DataGridView1.Rows(0).Cells(0)
     Ui.Answer(Function(f)
                 f.BeginInvoke(New Action(Sub() posao(CType(f, frmFaktura))))
@@ -35,7 +30,7 @@ Public Class ReceiptTests
               End Function)
     For Each odgovor As Action(Of Form) In naGornjem
       Ui.Answer(Function(f)
-                  Dim g As Form = ExchangeTests.Gornji()
+                  Dim g As Form = Ui.Top()
                   If g Is f Then Return False
                   odgovor(g)
                   Return True
@@ -49,22 +44,22 @@ Public Class ReceiptTests
   <Test>
   Public Sub Faktura_CustomerFoundWithF2TermKontoAndNote_SavedReadBackAndDeleted()
     Otvori(Sub(fa)
-             Tipka(fa.T1, Keys.F2)
-             Tipka(fa.T1, Keys.Enter)
-             Tipka(fa.T2, Keys.Enter)
-             fa.T3.Text = "15" : Tipka(fa.T3, Keys.Enter)
-             Tipka(fa.T4, Keys.Enter)
-             fa.T5.Text = "2040" : Tipka(fa.T5, Keys.Enter)
-             fa.T6.Text = "Isporuka u magacin" : Tipka(fa.T6, Keys.Enter)
-             Tipka(fa.cmdKraj, Keys.Escape)
-           End Sub, Sub(lookup) Tipka(lookup, Keys.Enter))
+             Ui.KeyIn(fa.T1, Keys.F2)
+             Ui.KeyIn(fa.T1, Keys.Enter)
+             Ui.KeyIn(fa.T2, Keys.Enter)
+             fa.T3.Text = "15" : Ui.KeyIn(fa.T3, Keys.Enter)
+             Ui.KeyIn(fa.T4, Keys.Enter)
+             fa.T5.Text = "2040" : Ui.KeyIn(fa.T5, Keys.Enter)
+             fa.T6.Text = "Isporuka u magacin" : Ui.KeyIn(fa.T6, Keys.Enter)
+             Ui.KeyIn(fa.cmdKraj, Keys.Escape)
+           End Sub, Sub(lookup) Ui.KeyIn(lookup, Keys.Enter))
     ' Every row of the receipt carries the invoice data; the invoice number is the first of store 1.
     Assert.AreEqual(4, Vrednost("SELECT Count(*) FROM KasaRacun WHERE SifraKomitenta = 7 AND BrojFakture = 10001 AND ValutaPlacanja = ? AND Konto = '2040'", New Date(2026, 3, 25)))
     Dim procitano As String = Nothing
     Otvori(Sub(fa)
              procitano = String.Join("|", fa.T1.Text, fa.lblSifraKupca.Text, fa.lblMestoKomitent.Text, fa.T3.Text, fa.lblValuta.Text, fa.T4.Text, fa.T5.Text, fa.lblFaktura.Text)
-             Tipka(fa.T2, Keys.F11)
-             Tipka(fa.cmdKraj, Keys.Escape)
+             Ui.KeyIn(fa.T2, Keys.F11)
+             Ui.KeyIn(fa.cmdKraj, Keys.Escape)
            End Sub, Sub(pitanje) Ui.ClickIn(pitanje, "Yes"))
     Assert.AreEqual("7|Kupac doo|Novi Sad|15|25/03/2026|44|2040|10001", procitano)
     ' Deleted: no customer, invoice number, term or konto; the fiscal number stays.
@@ -89,7 +84,7 @@ Public Class ReceiptTests
                fa.T1.Text = "99"
                fa.cmdUgovor.PerformClick()
                bezKupca = File.ReadAllText(ugovor)
-               Tipka(fa.cmdKraj, Keys.Escape)
+               Ui.KeyIn(fa.cmdKraj, Keys.Escape)
              End Sub)
     Finally
       File.Delete(ugovor)

@@ -36,16 +36,11 @@ Public Class ReportTests
     Stavka(5, 2003, Today.AddDays(-10), "PAY_CASH", "", 0, 0, 700)
   End Sub
 
-  ''' <summary>A key on a control, without Ui.Key's DoEvents (inside an answer that would run the answer again).</summary>
-  Private Shared Sub Tipka(ByVal ctl As Control, ByVal k As Keys)
-    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
-  End Sub
-
   ''' <summary>Queues the answer for the next window of type T on top; it runs from the message loop, so that
   ''' the windows it opens are answered in turn.</summary>
   Private Shared Sub Na(Of T As Form)(ByVal posao As Action(Of T))
     Ui.Answer(Function(f)
-                Dim g As Form = ExchangeTests.Gornji()
+                Dim g As Form = Ui.Top()
                 If Not TypeOf g Is T Then Return False
                 g.BeginInvoke(New Action(Sub() posao(DirectCast(g, T))))
                 Return True
@@ -58,7 +53,7 @@ Public Class ReportTests
     Na(Of frmIzvestaj)(Sub(r)
                          tekst = r.CrystalReportViewer1.Controls(0).Text
                          r.Button1.PerformClick()
-                         Tipka(r.CrystalReportViewer1, Keys.Escape)
+                         Ui.KeyIn(r.CrystalReportViewer1, Keys.Escape)
                        End Sub)
     Return Function() tekst
   End Function
@@ -68,7 +63,7 @@ Public Class ReportTests
     TipDok = 0
     Dim l As New frmGridDok
     l.Show()
-    GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+    Ui.Activate(l)
     Dim s As String = String.Join(" ", l.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
     l.Close()
     Return s
@@ -96,7 +91,7 @@ Public Class ReportTests
                                    For Each r As DataRow In CType(p.DataGridView1.DataSource, DataTable).Rows
                                      redovi.Add(String.Join(" ", Array.ConvertAll(r.ItemArray, Function(v) If(TypeOf v Is Date, "D" & (CDate(v).Date - Today).Days, CStr(v)))))
                                    Next
-                                   Tipka(p, Keys.Escape)
+                                   Ui.KeyIn(p, Keys.Escape)
                                  End Sub)
     CType(meni.Controls(dugme), Button).PerformClick()
     meni.Close()
@@ -114,11 +109,11 @@ Public Class ReportTests
     Dim procitano As New List(Of String)
     Na(Of frmKasaRacunProStanje)(Sub(s)
                                    s.T0.Text = "1"
-                                   Tipka(s.T0, Keys.Enter)
+                                   Ui.KeyIn(s.T0, Keys.Enter)
                                    procitano.Add(s.T1.Text & s.T0.Enabled)
                                    s.T1.Text = "9"
-                                   Tipka(s.T1, Keys.Enter)
-                                   Tipka(s.T0, Keys.Escape)
+                                   Ui.KeyIn(s.T1, Keys.Enter)
+                                   Ui.KeyIn(s.T0, Keys.Escape)
                                  End Sub)
     meni.cmdRacunStanje.PerformClick()
     Assert.AreEqual("9,9,9,9,9", Stanja())
@@ -126,20 +121,20 @@ Public Class ReportTests
 
     Na(Of frmKasaRacunProStanje)(Sub(s)
                                    s.T0.Text = "1"
-                                   Tipka(s.T0, Keys.Enter)
+                                   Ui.KeyIn(s.T0, Keys.Enter)
                                    procitano.Add(s.T1.Text)
                                    s.T1.Text = "5"
-                                   Tipka(s.T1, Keys.Enter)
+                                   Ui.KeyIn(s.T1, Keys.Enter)
                                    procitano.Add(Stanja() & s.T1.Enabled)
                                    s.T1.Text = "0"
-                                   Tipka(s.T1, Keys.Enter)
+                                   Ui.KeyIn(s.T1, Keys.Enter)
                                    s.T0.Text = "77"
-                                   Tipka(s.T0, Keys.Enter)
+                                   Ui.KeyIn(s.T0, Keys.Enter)
                                    procitano.Add(s.T1.Enabled.ToString())
-                                   Tipka(s.T0, Keys.Escape)
+                                   Ui.KeyIn(s.T0, Keys.Escape)
                                  End Sub)
     Ui.Answer(Function(f)
-                Dim g As Form = ExchangeTests.Gornji()
+                Dim g As Form = Ui.Top()
                 Return g IsNot f AndAlso Ui.ClickIn(g, "OK")
               End Function)
     meni.cmdRacunStanje.PerformClick()
@@ -164,7 +159,7 @@ Public Class ReportTests
     meni.Show()
     Dim standardna As Func(Of String) = Nothing, sa104 As Func(Of String) = Nothing
     Na(Of frmGridDok)(Sub(l)
-                        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+                        Ui.Activate(l)
                         Na(Of frmFaktura)(Sub(fa)
                                             fa.T6.Text = "Isporuka do 5."
                                             standardna = Izvestaj()
@@ -172,10 +167,10 @@ Public Class ReportTests
                                             TipFakture = 104
                                             sa104 = Izvestaj()
                                             fa.cmdStampaj.PerformClick()
-                                            Tipka(fa.cmdKraj, Keys.Escape)
+                                            Ui.KeyIn(fa.cmdKraj, Keys.Escape)
                                           End Sub)
                         l.cmdStampa.PerformClick()
-                        Tipka(l, Keys.Escape)
+                        Ui.KeyIn(l, Keys.Escape)
                       End Sub)
     meni.cmdRacuni.PerformClick()
     meni.Close()
@@ -201,7 +196,7 @@ Public Class ReportTests
                              Na(Of frmStampaCenaUpit)(Sub(u)
                                                         tekst = Izvestaj()
                                                         u.RB2.PerformClick()
-                                                        Tipka(u, Keys.Escape)
+                                                        Ui.KeyIn(u, Keys.Escape)
                                                       End Sub)
                              c.cmdStampaj.PerformClick()
                              c.Close()

@@ -61,16 +61,6 @@ Public Class SaleTests
     Return True
   End Function
 
-  ''' <summary>Raises Activated, as a window manager's focus does (Xvfb has none).</summary>
-  Private Shared Sub Aktiviraj(ByVal f As Form)
-    GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
-  End Sub
-
-  ''' <summary>A key inside an answer to a modal window: Ui.Key without its DoEvents, which would run the answer again.</summary>
-  Private Shared Sub Taster(ByVal ctl As Control, ByVal k As Keys)
-    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
-  End Sub
-
   ''' <summary>A mouse click on a grid's row: the cell is entered, then clicked.</summary>
   Private Shared Sub Klik(ByVal g As DataGridView, ByVal red As Integer)
     For Each ime As String In {"OnCellEnter", "OnCellClick"}
@@ -111,14 +101,14 @@ Public Class SaleTests
     NijeOdgovarajucaGodina = True
     F = New frmOsnovna
     Pazi(AddressOf F.Show)
-    Aktiviraj(F)
+    Ui.Activate(F)
     Assert.That(Cekaj(Function() Not F.IsDisposed AndAlso F.Text.Contains("Fiskalnog")), "the cash screen did not start a receipt")
   End Sub
 
   ''' <summary>A key on the cash screen; the screen is active again after any window the key opened.</summary>
   Private Sub Tipka(ByVal ctl As Control, ByVal k As Keys)
     Pazi(Sub() Ui.Key(ctl, k))
-    If Not F.IsDisposed Then Aktiviraj(F)
+    If Not F.IsDisposed Then Ui.Activate(F)
   End Sub
 
   ''' <summary>Rings up a known code with its quantity.</summary>
@@ -142,11 +132,11 @@ Public Class SaleTests
   Private Sub Plati(Optional ByVal gotovina As String = "", Optional ByVal cek As String = "", Optional ByVal kartica As String = "")
     Odgovor(Of frmKasaPlacanje)(Sub(p)
                                   p.T1.Text = gotovina
-                                  Taster(p.T1, Keys.Enter)
+                                  Ui.KeyIn(p.T1, Keys.Enter)
                                   p.T2.Text = cek
-                                  Taster(p.T2, Keys.Enter)
+                                  Ui.KeyIn(p.T2, Keys.Enter)
                                   p.T3.Text = kartica
-                                  Taster(p.T3, Keys.Enter)
+                                  Ui.KeyIn(p.T3, Keys.Enter)
                                   p.cmdStampa.PerformClick()
                                 End Sub)
     Ui.Answer(AddressOf Ceka)
@@ -160,10 +150,7 @@ Public Class SaleTests
   Private Function Ceka(ByVal f As Form) As Boolean
     Dim c As frmCeka = TryCast(f, frmCeka)
     If c Is Nothing Then Return False
-    Dim gornji As Form = c
-    For Each m As Form In Application.OpenForms
-      If m.Modal AndAlso m.Visible Then gornji = m
-    Next
+    Dim gornji As Form = If(Ui.Top(), c)
     If gornji IsNot c Then
       If Not Odgovoreni.Contains(gornji) Then
         Odgovoreni.Add(gornji)
@@ -311,7 +298,7 @@ Public Class SaleTests
     ' F9: the receipts, with the one just saved.
     Dim redovi As Integer = -1, prvi As Object = Nothing
     Odgovor(Of frmGridDok)(Sub(g)
-                             Aktiviraj(g)
+                             Ui.Activate(g)
                              redovi = g.DataGridView1.RowCount
                              prvi = g.DataGridView1.Rows(0).Cells(8).Value
                              g.cmdKraj.PerformClick()
@@ -328,10 +315,10 @@ Public Class SaleTests
     Dim posleCeka, posleManje As Boolean
     Odgovor(Of frmKasaPlacanje)(Sub(p)
                                   p.T2.Text = "150"
-                                  Taster(p.T3, Keys.Enter)
+                                  Ui.KeyIn(p.T3, Keys.Enter)
                                   posleCeka = p.cmdStampa.Enabled OrElse p.T2.Text <> ""
                                   p.T1.Text = "100"
-                                  Taster(p.T3, Keys.Enter)
+                                  Ui.KeyIn(p.T3, Keys.Enter)
                                   posleManje = p.cmdStampa.Enabled
                                   p.Close()
                                 End Sub)
@@ -415,14 +402,14 @@ Public Class SaleTests
     ' The newest held bill comes first: delete it, then recall the other one.
     Ctrl(True)
     Odgovor(Of frmGridDok)(Sub(g)
-                             Aktiviraj(g)
+                             Ui.Activate(g)
                              Klik(g.DataGridView1, 0)
                              g.cmdBrisi.PerformClick()
                            End Sub)
     Tipka(F.T1, Keys.F7)
     Assert.AreEqual(0, Broj("SELECT COUNT(*) FROM KasaRacunOdlozeni WHERE BrojRacuna = 2"))
     Odgovor(Of frmGridDok)(Sub(g)
-                             Aktiviraj(g)
+                             Ui.Activate(g)
                              Klik(g.DataGridView1, 0)
                              g.cmdVrati.PerformClick()
                            End Sub)
@@ -451,7 +438,7 @@ Public Class SaleTests
     StringAssert.Contains("Broj Fiskalnog isecka 10", F.Text)
     Odgovor(Of frmGridF2)(Sub(g)
                             g.DataGridView1.CurrentCell = g.DataGridView1.Rows(1).Cells(0)
-                            Taster(g, Keys.Enter)
+                            Ui.KeyIn(g, Keys.Enter)
                           End Sub)
     Tipka(F.T1, Keys.F2)
     Assert.AreEqual("200", F.T1.Text)

@@ -15,12 +15,6 @@ Public Class ScreenTests
     Ui.ClearAnswers()
   End Sub
 
-  ''' <summary>A key that closes a modal screen, from inside its answer: Ui.Key's DoEvents there would
-  ''' take the message that ends the modal loop under Mono, and ShowDialog would never return.</summary>
-  Private Shared Sub KljucZatvara(ByVal ctl As Control, ByVal k As Keys)
-    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
-  End Sub
-
   ''' <summary>Answers the next modal window, an editor of type T: runs izmena on its table, saves with Upisi and closes it.</summary>
   Private Shared Sub Uredi(Of T As frmMatTabela)(ByVal izmena As Action(Of DataTable))
     Ui.Answer(Function(f)
@@ -28,7 +22,7 @@ Public Class ScreenTests
                 Dim e As frmMatTabela = f
                 izmena(e.DataGridView1.DataSource)
                 e.cmdUpisi.PerformClick()
-                KljucZatvara(e.DataGridView1, Keys.Escape)
+                Ui.KeyIn(e.DataGridView1, Keys.Escape)
                 Return True
               End Function)
   End Sub
@@ -196,14 +190,14 @@ Public Class ScreenTests
                 Dim g As frmGridF2 = f
                 redovi = g.DataGridView1.Rows.Count
                 g.DataGridView1.CurrentCell = g.DataGridView1.Rows(1).Cells(1)
-                KljucZatvara(g, Keys.Enter)
+                Ui.KeyIn(g, Keys.Enter)
                 Return True
               End Function)
     TRAZI2("Rac")
     Assert.AreEqual(2, redovi) ' Firma 1 only, ordered by Naziv: Magacin, Prodavnica 1
     Assert.AreEqual("1", IzabranaSifra)
     Ui.Answer(Function(f)
-                KljucZatvara(f, Keys.Escape)
+                Ui.KeyIn(f, Keys.Escape)
                 Return True
               End Function)
     TRAZI2("Rac")

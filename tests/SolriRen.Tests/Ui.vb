@@ -10,9 +10,28 @@ Public Module Ui
 
   ''' <summary>Raises KeyDown on the control, as a key pressed there.</summary>
   Public Sub Key(ByVal ctl As Control, ByVal k As Keys)
-    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
+    KeyIn(ctl, k)
     Application.DoEvents()
   End Sub
+
+  ''' <summary>Key without its DoEvents, for inside an answer to a modal window: there DoEvents would run the answer again, or take the message that ends the modal loop so that Mono's ShowDialog never returns.</summary>
+  Public Sub KeyIn(ByVal ctl As Control, ByVal k As Keys)
+    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
+  End Sub
+
+  ''' <summary>Raises Activated, as a window manager's focus does (Xvfb has none).</summary>
+  Public Sub Activate(ByVal f As Form)
+    GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+  End Sub
+
+  ''' <summary>The topmost visible modal window, or Nothing.</summary>
+  Public Function Top() As Form
+    Dim g As Form = Nothing
+    For Each f As Form In Application.OpenForms
+      If f.Modal AndAlso f.Visible Then g = f
+    Next
+    Return g
+  End Function
 
   ''' <summary>Queues an answer for the next modal window that opens; it returns True once it has answered.</summary>
   Public Sub Answer(ByVal odgovor As Func(Of Form, Boolean))
