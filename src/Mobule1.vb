@@ -1175,7 +1175,6 @@ Prodji:
       End If
     End If
 
-    GetUserLocaleInfo = Position
   End Function
 
 

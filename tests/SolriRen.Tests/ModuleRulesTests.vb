@@ -140,8 +140,8 @@ Public Class ModuleRulesTests
     Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", f)
     Try
       Dim lcid As Integer = GetSystemDefaultLCID()
-      ' It returns the length with the closing null and keeps the text in StariFormatDatuma.
-      Assert.AreEqual("11", GetUserLocaleInfo(lcid, LOCALE_SSHORTDATE))
+      ' It returns the text and keeps it in StariFormatDatuma.
+      Assert.AreEqual("dd.MM.yyyy", GetUserLocaleInfo(lcid, LOCALE_SSHORTDATE))
       Assert.AreEqual("dd.MM.yyyy", StariFormatDatuma)
       SetLocaleInfo(lcid, LOCALE_SSHORTDATE, "M/d/yyyy")
       GetUserLocaleInfo(lcid, LOCALE_SSHORTDATE)
