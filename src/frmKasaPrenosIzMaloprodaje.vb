@@ -63,6 +63,9 @@ Public Class frmKasaPrenosIzMaloprodaje
             ' very table the following INSERT reads from, so the run stops.
             If putDoVeleprodaje = putDoMaloprodaje Then
                 MsgBox("Ne sme da postoji put do veleprodaje, PREKIDAM RAD", MsgBoxStyle.OkOnly, " GRESKA")
+                cnADONet1.Close()
+                putD = putDoKase
+                Call OtvoriBazu()
                 Exit Sub
             End If
             ' A missing wholesale file only warns. The run continues with the retail tables as
@@ -223,7 +226,7 @@ Public Class frmKasaPrenosIzMaloprodaje
                 cnADONet1.Dispose()
                 putD = putDoMaloprodaje
                 Call OtvoriBazu()
-                ProgressBar1.Maximum = BrojRedovaWL - 1
+                ProgressBar1.Maximum = Math.Max(BrojRedovaWL - 1, 0)
                 ProgressBar1.Value = 0
                 For i As Integer = 0 To BrojRedovaWL - 1
                     ProgressBar1.Value = i
@@ -279,6 +282,9 @@ Public Class frmKasaPrenosIzMaloprodaje
         CitajTabeluC(myTable1c, vSQL, " ")
         If BrojRedovaWc = 0 Then
             MsgBox("NEMA PODATAKA ZA PRENOS", MsgBoxStyle.OkOnly, "GREKA")
+            cnADONet1.Close()
+            putD = putDoKase
+            Call OtvoriBazu()
             Me.Close()
             Exit Sub
         End If
@@ -445,7 +451,7 @@ Public Class frmKasaPrenosIzMaloprodaje
                     ' matches a stored 100.00.
                     Cena = Format(Val(RedW1.Item("Cena")), "0.00")
 
-                    If Val(Cena) < 0.01 And Val(Cena) > 999999 Then
+                    If Val(Cena) < 0.01 Or Val(Cena) > 999999 Then
                         MsgBox("NE VALJA CENA NA  SIFRI " & Sifra & " NE SME BITI " & Cena & "  Promenite je.")
                         Dobro = False
 
@@ -459,7 +465,7 @@ Public Class frmKasaPrenosIzMaloprodaje
                         Call SaljiKasi("P")
                         StampajNalepnicu = True
                     End If
-                    If Val(Trim(RedW1.Item("Tarifa"))) < 1 And Val(Trim(RedW1.Item("Tarifa"))) > 2 Then
+                    If Val(Trim(RedW1.Item("Tarifa"))) < 1 Or Val(Trim(RedW1.Item("Tarifa"))) > 2 Then
                         MsgBox("NE VALJA TARIFA NA  SIFRI " & Sifra & " NE SME BITI " & Trim(RedW1.Item("Tarifa")) & "  Promenite je.")
                         Dobro = False
                     End If
@@ -563,13 +569,13 @@ Public Class frmKasaPrenosIzMaloprodaje
             End If
 
 
-            If Val(Trim(RedW1.Item("Tarifa"))) < 1 And Val(Trim(RedW1.Item("Tarifa"))) > 2 Then
+            If Val(Trim(RedW1.Item("Tarifa"))) < 1 Or Val(Trim(RedW1.Item("Tarifa"))) > 2 Then
                 MsgBox("NE VALJA TARIFA NA  SIFRI " & Sifra & " NE SME BITI " & Trim(RedW1.Item("Tarifa")) & "  Promenite je.")
                 Dobro = False
             End If
             Cena = Format(Val(RedW1.Item("Cena")), "0.00")
 
-            If Val(Cena) < 0.01 And Val(Cena) > 999999 Then
+            If Val(Cena) < 0.01 Or Val(Cena) > 999999 Then
                 MsgBox("NE VALJA CENA NA  SIFRI " & Sifra & " NE SME BITI " & Cena & "  Promenite je.")
                 Dobro = False
 
@@ -655,7 +661,7 @@ Public Class frmKasaPrenosIzMaloprodaje
     Private Sub Nalepnica()
         RedWM = myTableM.NewRow
         With RedWM
-            .Item("Datum") = Now()
+            .Item("Datum") = Now.Date
             .Item("Sifra") = Sifra
             .Item("Naziv") = Naziv
             .Item("Cena") = Cena
@@ -672,7 +678,7 @@ Public Class frmKasaPrenosIzMaloprodaje
     ''' partners whose Sifra is missing; existing partners are never updated.
     ''' </summary>
     Private Sub Komitenti()
-        ProgressBar1.Maximum = BrojRedovaWL - 1
+        ProgressBar1.Maximum = Math.Max(BrojRedovaWL - 1, 0)
         ProgressBar1.Value = 0
         For i As Integer = 0 To BrojRedovaWL - 1
             ProgressBar1.Value = i

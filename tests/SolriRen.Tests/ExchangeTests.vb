@@ -50,6 +50,8 @@ Public Class ExchangeTests
               End Function)
     dugme(meni).PerformClick()
     meni.Close()
+    ' A dialog that closed itself leaves the last answer unused.
+    If dlg.IsDisposed AndAlso rezultat Is Nothing Then Ui.ClearAnswers()
     Assert.AreEqual(0, Ui.Pending())
     Return rezultat
   End Function
@@ -135,6 +137,40 @@ Public Class ExchangeTests
       StringAssert.StartsWith(red(1), izvestaj(red(0)))
       StringAssert.EndsWith(red(2), izvestaj(red(0)))
     Next
+  End Sub
+
+  <Test>
+  Public Sub Donesi_NoDataEvenFromAWholesaleWithoutArticles_OrWholesaleIsRetail_BackOnTheRegisterDatabase()
+    Dim kasa As String = putD
+    Racunovodstvo(Par6)
+    Racunovodstvo(Par5)
+    Prenesi(Function(m) m.cmdDonesi)
+    Assert.AreEqual({"GREKA"}, Poruke)
+    Assert.AreEqual(kasa, putD)
+    Assert.AreEqual(0, Vrednost("SELECT Count(*) FROM KasaCenovnikUlaz"))
+    Par5 = Par6
+    Prenesi(Function(m) m.cmdDonesi)
+    Assert.AreEqual({" GRESKA"}, Poruke)
+    Assert.AreEqual(kasa, putD)
+    Assert.AreEqual(0, Vrednost("SELECT Count(*) FROM KasaCenovnikUlaz"))
+  End Sub
+
+  <Test>
+  Public Sub Donesi_TwiceADay_FromRetailWithoutCustomers_ZeroPriceAndTariffOutside1To2Refused_LabelsOfTheLastRunOnly()
+    Notepad()
+    Artikal("B1", "Mleko", "l", 80)
+    Artikal("D1", "Jaja", "kom", 12)
+    Dim mal As String = Racunovodstvo(Par6,
+      "INSERT INTO MatArtikla (Firma, Sifra, Naziv, Jm, Tb) VALUES (1, 'A1', 'Hleb', 'kom', '1'), (1, 'B1', 'Mleko', 'l', '1'), (1, 'C1', 'Sir', 'kg', '7'), (1, 'D1', 'Jaja', 'kom', '7'), (1, 'E1', 'Sok', 'kom', '2');" &
+      "INSERT INTO RobIRac VALUES (1, 1, 1, 'A1', '1340', 0, '2020-03-01 00:00:00', 1, 'RobIRac'), (1, 1, 1, 'B1', '1340', 0, '2020-03-01 00:00:00', 1, 'RobIRac'), " &
+      "(1, 1, 1, 'C1', '1340', 300, '2020-03-01 00:00:00', 1, 'RobIRac'), (1, 1, 1, 'D1', '1340', 12, '2020-03-01 00:00:00', 1, 'RobIRac'), (1, 1, 1, 'E1', '1340', 120, '2020-03-01 00:00:00', 1, 'RobIRac');")
+    Assert.AreEqual("Promenjeno cena : 1", Prenesi(Function(m) m.cmdDonesi))
+    Assert.AreEqual("B1/80/1 D1/12/1 E1/120/2", Kljucevi("SELECT Sifra, Cena, Tarifa FROM KasaCenovnik ORDER BY Sifra"))
+    ' No wholesale; the four refusals; D1's tariff asks for the register's articles to be deleted.
+    Assert.AreEqual({"Obavestenje", "SolriRen", "SolriRen", "SolriRen", "SolriRen", "ZAKLJUCITE DAN PRE BRISANJA"}, Poruke)
+    Sql("UPDATE RobIRac IN '" & mal & "' SET MpCena = 130 WHERE SifArtikla = 'E1'")
+    Assert.AreEqual("Promenjeno cena : 1", Prenesi(Function(m) m.cmdDonesi))
+    Assert.AreEqual("E1/130", Kljucevi("SELECT Sifra, Cena FROM Nalepnice"))
   End Sub
 
   <Test>
