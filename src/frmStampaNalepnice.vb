@@ -67,7 +67,7 @@ Public Class frmStampaNalepnice
 
     End Sub
 
-    Private Sub DateTimePicker1_CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.CloseUp
+    Private Sub DateTimePicker1_CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.CloseUp, DateTimePicker1.ValueChanged
 
         ' Dropping the time part keeps the comparison to whole days.
         DatumIzabrani = DateTimePicker1.Value.Date

@@ -9,20 +9,21 @@ Namespace CrystalDecisions.Shared
   End Class
   Public Enum SortFieldType
     RecordSortField
-    GroupSortField
   End Enum
   Public Enum SortDirection
     AscendingOrder
-    DescendingOrder
   End Enum
 End Namespace
 
 Namespace CrystalDecisions.CrystalReports.Engine
-  ''' <summary>A report. The designer's class (rptX) names its table, the fields it shows, the rows its
-  ''' details section shows (a DataTable.Select expression) and its sort fields.</summary>
+  ''' <summary>A report. The designer's class (rptX) names its table (or the query that joins its tables),
+  ''' the fields it shows once above the rows (from the first row kept), the fields of the rows, the rows
+  ''' its details section shows (a DataTable.Select expression) and its sort fields.</summary>
   Public Class ReportDocument
     Implements IDisposable
     Protected TableName As String
+    Protected Query As String
+    Protected HeaderNames As String() = {}
     Protected FieldNames As String() = {}
     Protected DetailRows As String = ""
     Public RecordSelectionFormula As String = ""
@@ -49,7 +50,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
       Dim cn As New OleDbConnection
       cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataSourceConnections(0).DatabaseName
       cn.Open()
-      Call New OleDbDataAdapter("SELECT * FROM " & TableName, cn).Fill(table)
+      Call New OleDbDataAdapter(If(Query, "SELECT * FROM " & TableName), cn).Fill(table)
       cn.Close()
       cn.Dispose()
 
@@ -59,16 +60,22 @@ Namespace CrystalDecisions.CrystalReports.Engine
       End If
       Dim sort As New List(Of String)
       For Each f As SortField In DataDefinition.SortFields
-        If f.Field IsNot Nothing Then sort.Add(f.Field.Name & If(f.SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder, " DESC", " ASC"))
+        If f.Field IsNot Nothing Then sort.Add(f.Field.Name)
       Next
 
       Dim lines As New List(Of String()) From {FieldNames}
+      Dim header As DataRow = Nothing
       For Each row As DataRow In table.Select(DetailRows, String.Join(", ", sort))
-        If Keeps(row, conditions) Then lines.Add(Array.ConvertAll(FieldNames, Function(f) Cell(row(f))))
+        If Not Keeps(row, conditions) Then Continue For
+        If header Is Nothing Then header = row
+        lines.Add(Array.ConvertAll(FieldNames, Function(f) Cell(row(f))))
       Next
       Dim text As New System.Text.StringBuilder(Me.GetType().Name & vbCrLf)
       For Each p In Parameters
         text.Append(p.Key & ": " & p.Value & vbCrLf)
+      Next
+      For Each f In If(header Is Nothing, {}, HeaderNames)
+        text.Append(f & ": " & Cell(header(f)) & vbCrLf)
       Next
       Dim widths(FieldNames.Length - 1) As Integer
       Dim number = Array.ConvertAll(FieldNames, Function(f) Type.GetTypeCode(table.Columns(f).DataType) >= TypeCode.SByte AndAlso Type.GetTypeCode(table.Columns(f).DataType) <= TypeCode.Decimal)

@@ -139,7 +139,9 @@ Friend Module Jet
       End While
       imena(i) = ime
       Dim tip As Type = tipovi(i)
+      ' A computed column takes the type of its first value, or Double when any of its values is real, as Jet gives it.
       For Each red As Object() In redovi
+        If tipovi(i) Is Nothing AndAlso TypeOf red(i) Is Double Then tip = GetType(Double)
         If tip Is Nothing AndAlso Not IsDBNull(red(i)) Then tip = red(i).GetType()
       Next
       If tip Is GetType(Long) Then tip = GetType(Integer)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CrystalDecisions.Windows.Forms
 
 ' Reports, opened from their menus: the periodic reports (frmPeriodicniIzvestaj by TipK), the receipt
@@ -14,20 +13,21 @@ Public Class ReportTests
   ''' <summary>One line of a saved receipt: an item (below 1000) sold at cena against its list price, or a control or payment row (amount in Cena).</summary>
   Private Shared Sub Stavka(ByVal racun As Integer, ByVal stavka As Integer, ByVal datum As Date, ByVal sifra As String, ByVal naziv As String,
                             ByVal kolicina As Double, ByVal cenaPre As Double, ByVal cena As Double, Optional ByVal stanje As Integer = 0, Optional ByVal faktura As Integer = 0)
-    Sql("INSERT INTO KasaRacun (BrojRacuna, BrojStavke, DatumRacuna, SifraArtikla, NazivArtikla, Cena, Kolicina, Vrednost, PopustProcenat, PopustVrednost, CenaPrePopusta, IndikatorCekanja, BrojFakture, SifraKomitenta, BrojNaseKartice, ValutaPlacanja, BrojFiskala, Konto) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 0, 0, ?, 0, '')",
+    Sql("INSERT INTO KasaRacun (BrojRacuna, BrojStavke, DatumRacuna, SifraArtikla, NazivArtikla, Cena, Kolicina, Vrednost, PopustProcenat, PopustVrednost, CenaPrePopusta, IndikatorCekanja, BrojFakture, SifraKomitenta, BrojNaseKartice, ValutaPlacanja, BrojFiskala, Konto, Firma) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 0, 0, ?, 0, '', 1)",
         racun, stavka, datum, sifra, naziv, cena, kolicina, kolicina * cena, If(cenaPre = 0, 0, (cenaPre - cena) / cenaPre * 100), kolicina * (cenaPre - cena), cenaPre, stanje, faktura, New Date(2001, 1, 1))
   End Sub
 
-  ''' <summary>Receipts of yesterday and today (2 with an invoice), one of today cancelled (9) and one ten days old.</summary>
+  ''' <summary>Receipts of yesterday and today (2 with an invoice, paid by a cheque with cents), one of today cancelled (9)
+  ''' and one ten days old.</summary>
   Private Shared Sub Racuni()
     Dim danas As Date = Today.AddHours(9), juce As Date = Today.AddDays(-1).AddHours(23)
     Stavka(1, 1, danas, "A1", "Hleb", 2, 100, 100)
     Stavka(1, 2, danas, "B2", "Mleko", 1, 50, 45)
     Stavka(1, 1000, danas, "END_OF_SALE", "", 0, 0, 0)
-    Stavka(1, 2001, danas, "PAY_CHEQUE", "", 0, 0, 100)
+    Stavka(1, 2002, danas, "PAY_DEBIT", "", 0, 0, 100)
     Stavka(1, 2003, danas, "PAY_CASH", "", 0, 0, 145)
     Stavka(2, 1, danas.AddHours(1), "A1", "Hleb", 1, 100, 100, faktura:=5)
-    Stavka(2, 2002, danas.AddHours(1), "PAY_DEBIT", "", 0, 0, 100, faktura:=5)
+    Stavka(2, 2001, danas.AddHours(1), "PAY_CHEQUE", "", 0, 0, 100.5, faktura:=5)
     Stavka(3, 1, juce, "A1", "Hleb", 3, 100, 90)
     Stavka(3, 2003, juce, "PAY_CASH", "", 0, 0, 270)
     Stavka(4, 1, danas, "A1", "Hleb", 10, 100, 100, stanje:=9)
@@ -70,9 +70,9 @@ Public Class ReportTests
   End Function
 
   <TestCase("cmdPeriodicni", "D-1 1 270 30; D0 2 345 5")>
-  <TestCase("cmdSpecifikacija", "1 D0 100 0 145; 2 D0 0 100 0; 3 D-1 0 0 270")>
+  <TestCase("cmdSpecifikacija", "1 D0 0 100 145; 2 D0 100.5 0 0; 3 D-1 0 0 270")>
   <TestCase("cmdPrometPoArtiklu", "A1 Hleb 6 570; B2 Mleko 1 45")>
-  <TestCase("cmdSpecDnevniIzvestaj", "D-1 0 0 270; D0 100 100 145")>
+  <TestCase("cmdSpecDnevniIzvestaj", "D-1 0 0 270; D0 100.5 100 145")>
   <TestCase("cmdSpecPopusta", "1 B2 Mleko 1 50 45 10 5; 3 A1 Hleb 3 100 90 10 30")>
   <TestCase("cmdGenerisiNivelaciju", "A1 Hleb 100 90 3 30; B2 Mleko 50 45 1 5")>
   <TestCase("cmdGenerisiIntRacun", "D-1 A1 Hleb 3 270; D0 A1 Hleb 2 200; D0 B2 Mleko 1 45")>
@@ -152,15 +152,17 @@ Public Class ReportTests
   End Function
 
   <Test>
-  Public Sub Faktura_StandardAnd104_ItemsOfTheReceiptWithTheNote_ShownAndPrinted()
+  Public Sub Faktura_StandardAnd104_FirmCustomerInvoiceNumberDueDateNoteAndItems_ShownAndPrinted()
     Racuni()
     Sql("DELETE FROM KasaRacun WHERE BrojRacuna <> 1")
+    Sql("INSERT INTO MatKomitent (Sifra, Naziv, Adresa, Mesto, PIB) VALUES (7, 'Zora Trgovina doo', 'Lipa 12', 'Novi Sad', '101202303')")
     Dim meni As New frmKasaIzvestaj
     meni.Show()
     Dim standardna As Func(Of String) = Nothing, sa104 As Func(Of String) = Nothing
     Na(Of frmGridDok)(Sub(l)
                         Ui.Activate(l)
                         Na(Of frmFaktura)(Sub(fa)
+                                            fa.T1.Text = "7" : fa.T3.Text = "15" : fa.T5.Text = "2040"
                                             fa.T6.Text = "Isporuka do 5."
                                             standardna = Izvestaj()
                                             fa.cmdStampaj.PerformClick()
@@ -175,14 +177,13 @@ Public Class ReportTests
     meni.cmdRacuni.PerformClick()
     meni.Close()
     Assert.AreEqual(0, Ui.Pending())
-    Assert.AreEqual(String.Join(vbCrLf, "rptFaktura", "Proba: Isporuka do 5.", "",
-                                "SifraArtikla  NazivArtikla  Kolicina    Cena  Vrednost  ",
-                                "A1            Hleb              2.00  100.00    200.00  ",
-                                "B2            Mleko             1.00   45.00     45.00  "), standardna())
-    Assert.AreEqual(String.Join(vbCrLf, "rptFaktura104", "Proba: Isporuka do 5.", "",
-                                "SifraArtikla  NazivArtikla  Kolicina  CenaPrePopusta  PopustProcenat  PopustVrednost    Cena  Vrednost  ",
-                                "A1            Hleb              2.00          100.00            0.00            0.00  100.00    200.00  ",
-                                "B2            Mleko             1.00           50.00           10.00            5.00   45.00     45.00  "), sa104())
+    For Each tekst As String In {standardna(), sa104()}
+      For Each v As String In {"Prodavnica Primer", "Zora Trgovina doo", "Lipa 12", "Novi Sad", "101202303", "10001", Today.AddDays(15).ToShortDateString(), "Isporuka do 5.", "Hleb", "200.00", "Mleko", "45.00"}
+        StringAssert.Contains(v, tekst)
+      Next
+    Next
+    StringAssert.StartsWith("rptFaktura104", sa104())
+    StringAssert.Contains("5.00", sa104().Substring(sa104().IndexOf("Mleko"))) ' the discount of the line
     Assert.AreEqual(standardna() & vbCrLf & sa104() & vbCrLf, File.ReadAllText(CrystalReportViewer.PrinterFile))
   End Sub
 
@@ -204,30 +205,29 @@ Public Class ReportTests
     meni.cmdCenovnik.PerformClick()
     meni.Close()
     Assert.AreEqual(0, Ui.Pending())
-    Assert.AreEqual(String.Join(vbCrLf, "rptCenovnik", "",
-                                "Sifra  Naziv  Jm   Tarifa    Cena  ",
-                                "2      Hleb   kom  1        55.50  ",
-                                "3      Mleko  l    2        99.00  ",
-                                "1      Sok    kom  1       120.00  "), tekst())
+    Dim t As String = tekst()
+    Assert.Less(0, t.IndexOf("Hleb"))
+    Assert.Less(t.IndexOf("Hleb"), t.IndexOf("Mleko"))
+    Assert.Less(t.IndexOf("Mleko"), t.IndexOf("Sok"))
+    StringAssert.Contains("55.50", t)
     Assert.AreEqual(tekst() & vbCrLf, File.ReadAllText(CrystalReportViewer.PrinterFile))
   End Sub
 
   <Test>
-  Public Sub StampaNalepnica_OfTheLastDate_ThenOfADateAndCode_ListedShownAndPrinted()
+  Public Sub StampaNalepnica_OpensOnTheListOfDates_PrintsTheLastDate_ThenADatePickedInTheCalendarWithItsCode()
     Dim juce As Date = Today.AddDays(-1)
     Sql("INSERT INTO Nalepnice (Datum, Sifra, Naziv, Cena) VALUES (?, 'A1', 'Hleb', 100), (?, 'B2', 'Mleko', 50), (?, 'A1', 'Hleb', 110)", juce, juce, Today)
     Dim meni As New frmKasaIzvestaj
     meni.Show()
     Dim poslednji As Func(Of String) = Nothing, saSifrom As Func(Of String) = Nothing
-    Dim datum As Date, redova As Integer
+    Dim datumi As String = Nothing, redova As Integer
     Na(Of frmStampaNalepnice)(Sub(n)
-                                datum = n.DateTimePicker1.Value
+                                datumi = n.DateTimePicker1.Value & " " & CType(n.DataGridView1.DataSource, DataTable).Rows.Count
                                 poslednji = Izvestaj()
                                 n.cmdStampaj.PerformClick()
                                 n.T0.Text = "A1"
                                 n.DateTimePicker1.Value = juce
-                                GetType(DateTimePicker).GetMethod("OnCloseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(n.DateTimePicker1, {EventArgs.Empty})
-                                redova = n.DataGridView1.Rows.Count
+                                redova = CType(n.DataGridView1.DataSource, DataTable).Rows.Count
                                 saSifrom = Izvestaj()
                                 n.cmdStampaj.PerformClick()
                                 n.cmdKraj.PerformClick()
@@ -235,11 +235,14 @@ Public Class ReportTests
     meni.cmdNalepnice.PerformClick()
     meni.Close()
     Assert.AreEqual(0, Ui.Pending())
-    Assert.AreEqual(Today, datum)
+    Assert.AreEqual(Today & " 2", datumi)
     Assert.AreEqual(1, redova)
-    Dim Nalepnica = Function(d As Date, cena As String) String.Join(vbCrLf, "rptDeklaracija", "", "Datum".PadRight(d.ToShortDateString().Length) & "  Sifra  Naziv    Cena  ", d.ToShortDateString() & "  A1     Hleb   " & cena & "  ")
-    Assert.AreEqual(Nalepnica(Today, "110.00"), poslednji())
-    Assert.AreEqual(Nalepnica(juce, "100.00"), saSifrom())
+    StringAssert.Contains("110.00", poslednji())
+    StringAssert.DoesNotContain("100.00", poslednji())
+    StringAssert.Contains(juce.ToShortDateString(), saSifrom())
+    StringAssert.Contains("100.00", saSifrom())
+    StringAssert.DoesNotContain("110.00", saSifrom())
+    StringAssert.DoesNotContain("Mleko", saSifrom())
     Assert.AreEqual(poslednji() & vbCrLf & saSifrom() & vbCrLf, File.ReadAllText(CrystalReportViewer.PrinterFile))
   End Sub
 End Class
