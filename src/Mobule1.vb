@@ -1175,6 +1175,7 @@ Prodji:
       End If
     End If
 
+    GetUserLocaleInfo = Position
   End Function
 
 

@@ -1,12 +1,6 @@
 ''' <summary>
-''' Lookup list of TRAZI1, whose SQL already carries its WHERE: frmGridF2 without the Firma limit.
+''' Lookup list of TRAZI1: frmGridF2 under the name TRAZI1 shows.
 ''' </summary>
 Public Class frmGridF1
     Inherits frmGridF2
-
-    Protected Overrides ReadOnly Property OgraniciFirmu() As Boolean
-        Get
-            Return False
-        End Get
-    End Property
 End Class

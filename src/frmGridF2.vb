@@ -2,23 +2,13 @@ Imports System.Data.OleDb
 
 ''' <summary>
 ''' Lookup list: shows the rows of strSQL ordered by strRedosled; the first cell of the picked row
-''' goes to IzabranaSifra. A numeric FirmaDod limits the rows to that Firma.
+''' goes to IzabranaSifra.
 ''' </summary>
 Public Class frmGridF2
     Private myTableF As New DataTable()
 
-    ''' <summary>frmGridF1 lists its SQL as it is, since the SQL already carries its WHERE.</summary>
-    Protected Overridable ReadOnly Property OgraniciFirmu() As Boolean
-        Get
-            Return IsNumeric(FirmaDod)
-        End Get
-    End Property
-
     Private Sub frmGridF2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sSql As String = strSQL
-        If OgraniciFirmu Then sSql = sSql & " WHERE Firma = ?"
-        Dim Adapter As New OleDbDataAdapter(sSql & " ORDER BY " & strRedosled, cnADONet1)
-        If OgraniciFirmu Then Adapter.SelectCommand.Parameters.AddWithValue("@Firma", CInt(FirmaDod))
+        Dim Adapter As New OleDbDataAdapter(strSQL & " ORDER BY " & strRedosled, cnADONet1)
         myTableF.Clear()
         Adapter.Fill(myTableF)
         DataGridView1.DataSource = myTableF

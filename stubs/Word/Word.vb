@@ -1,8 +1,6 @@
 ' Stand-in for Word's automation interop (Microsoft.Office.Interop.Word): a document is the text of its file.
 Namespace Microsoft.Office.Interop.Word
   Public Enum WdReplace
-    wdReplaceNone = 0
-    wdReplaceOne = 1
     wdReplaceAll = 2
   End Enum
 
@@ -57,12 +55,8 @@ Namespace Microsoft.Office.Interop.Word
       Me.Dokument = dokument
     End Sub
 
-    ' Word's parameters up to Replace, in Word's order; the matching options are taken and ignored.
-    Public Function Execute(Optional ByRef FindText As Object = Nothing, Optional ByRef MatchCase As Object = Nothing,
-                            Optional ByRef MatchWholeWord As Object = Nothing, Optional ByRef MatchWildcards As Object = Nothing,
-                            Optional ByRef MatchSoundsLike As Object = Nothing, Optional ByRef MatchAllWordForms As Object = Nothing,
-                            Optional ByRef Forward As Object = Nothing, Optional ByRef Wrap As Object = Nothing,
-                            Optional ByRef Format As Object = Nothing, Optional ByRef ReplaceWith As Object = Nothing,
+    ' The parameters the program passes by name.
+    Public Function Execute(Optional ByRef FindText As Object = Nothing, Optional ByRef ReplaceWith As Object = Nothing,
                             Optional ByRef Replace As Object = Nothing) As Boolean
       Dim nadjen As Boolean = Dokument.Tekst.Contains(CStr(FindText))
       If nadjen AndAlso Replace IsNot Nothing AndAlso CInt(Replace) = WdReplace.wdReplaceAll Then

@@ -10,7 +10,7 @@
  *   COLIBRI, FAVORITE: NNNNN.BON in PUTKAKASI -> ISECAKnnnnnn.TXT in PUTZAARHIVU/yyyymmdd, or
  *     NNNNN.OPIS and NNNNN.ERR in PUTIZKASE; ik.sys in PUTZAKOMANDE -> ik.sys in PUTZAARHIVU.
  *   HCPKasa: RAC_NNNNNN.XML in PUTKAKASI -> RAC_NNNNNN.OK or RAC_NNNNNN.ERR in PUTIZKASE;
- *     ART_*.XML and KOM_*.XML in PUTKAKASI are taken in.
+ *     ART_*.XML in PUTKAKASI are taken in.
  * A printed receipt is appended to DATA/TRAKA.TXT (the paper roll); the last fiscal number is
  * kept in DATA/BROJAC.TXT.
  */
@@ -496,7 +496,7 @@ static void hcp(void)
             else
                 snprintf(odg, sizeof odg, ",%d", n);
             pisi(iz, p, odg);
-        } else if (!strncmp(s, "ART_", 4) || !strncmp(s, "KOM_", 4)) {
+        } else if (!strncmp(s, "ART_", 4)) {
             int k = 0;
             if (!(t = uzmi(p)))
                 continue;

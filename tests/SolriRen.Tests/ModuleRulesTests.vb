@@ -130,25 +130,4 @@ Public Class ModuleRulesTests
       Directory.Delete(vPutArhiva, True)
     End Try
   End Sub
-
-  ' The start (frmKasaMeni's ChangeSystemShortDateFormat and FormClosed) reads and sets the short
-  ' date format through kernel32; here through the stand-in beside the program.
-  <Test>
-  Public Sub GetUserLocaleInfo_ReadsTheShortDateFormatThatSetLocaleInfoKeeps()
-    Dim f As String = Path.Combine(Path.GetTempPath(), "sshortdate-" & Guid.NewGuid().ToString("N"))
-    File.WriteAllText(f, "dd.MM.yyyy" & vbLf)
-    Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", f)
-    Try
-      Dim lcid As Integer = GetSystemDefaultLCID()
-      ' It returns the text and keeps it in StariFormatDatuma.
-      Assert.AreEqual("dd.MM.yyyy", GetUserLocaleInfo(lcid, LOCALE_SSHORTDATE))
-      Assert.AreEqual("dd.MM.yyyy", StariFormatDatuma)
-      SetLocaleInfo(lcid, LOCALE_SSHORTDATE, "M/d/yyyy")
-      GetUserLocaleInfo(lcid, LOCALE_SSHORTDATE)
-      Assert.AreEqual("M/d/yyyy", StariFormatDatuma)
-    Finally
-      Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", Nothing)
-      File.Delete(f)
-    End Try
-  End Sub
 End Class

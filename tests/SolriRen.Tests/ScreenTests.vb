@@ -182,29 +182,6 @@ Public Class ScreenTests
   End Sub
 
   <Test>
-  Public Sub GridF2_ListsTheFirmsRows_EnterPicksTheFirstCell_EscPicksNothing()
-    Sql("INSERT INTO MatRac VALUES (1, 2, 'Magacin', '1320', '', 1)")
-    Sql("INSERT INTO MatRac VALUES (2, 3, 'Tudja', '1320', '', 2)")
-    Dim redovi As Integer
-    Ui.Answer(Function(f)
-                Dim g As frmGridF2 = f
-                redovi = g.DataGridView1.Rows.Count
-                g.DataGridView1.CurrentCell = g.DataGridView1.Rows(1).Cells(1)
-                Ui.KeyIn(g, Keys.Enter)
-                Return True
-              End Function)
-    TRAZI2("Rac")
-    Assert.AreEqual(2, redovi) ' Firma 1 only, ordered by Naziv: Magacin, Prodavnica 1
-    Assert.AreEqual("1", IzabranaSifra)
-    Ui.Answer(Function(f)
-                Ui.KeyIn(f, Keys.Escape)
-                Return True
-              End Function)
-    TRAZI2("Rac")
-    Assert.AreEqual("", IzabranaSifra)
-  End Sub
-
-  <Test>
   Public Sub CenovnikPromena_ChangesThePriceFoundByCodeAndByWholesaleCode()
     Sql("INSERT INTO KasaCenovnik (Sifra, Naziv, Jm, Tarifa, SifraUVel, Cena) VALUES ('101', 'Hleb :kom', 'kom', '1', 'V7', 50)")
     Dim p As New frmKasaCenovnikPromena

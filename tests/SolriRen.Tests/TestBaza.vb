@@ -1,14 +1,16 @@
 ''' <summary>
 ''' The database the tests work on: this year's register database made from src/KasaSchema.sql in an
-''' empty data folder, opened and read as the program's start does.
+''' empty data folder, opened and read by the main window's own start.
 ''' </summary>
 Public Module TestBaza
+  Private Glavni As frmKasaMeni
 
-  ''' <summary>Empties /EVRILIX, makes \EVRILIX\KASA(year).MDB and the exchange folders of its parameters,
-  ''' opens it (putD, OtvoriBazu) and reads the parameters and the firm as frmKasaMeni.Parametri does.</summary>
+  ''' <summary>Empties /EVRILIX, makes \EVRILIX\KASA(year).MDB, opens and reads it with the main window that the
+  ''' start shows (frmKasaMeni's Load: the database, the parameters and the firm; the short date format kept in a
+  ''' file of the data folder), and makes the exchange folders of its parameters. The last test's main window goes.</summary>
   Public Sub Nova()
-    ' The program's start sets this culture (frmKasaMeni.ChangeSystemShortDateFormat).
-    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US", True)
+    Environment.SetEnvironmentVariable("KERNEL32_SSHORTDATE", "/EVRILIX/SSHORTDATE")
+    If Glavni IsNot Nothing Then Glavni.Dispose()
     cnADONet1.Close()
     Directory.CreateDirectory("/EVRILIX")
     For Each d As String In Directory.GetDirectories("/EVRILIX")
@@ -17,11 +19,9 @@ Public Module TestBaza
     For Each f As String In Directory.GetFiles("/EVRILIX")
       File.Delete(f)
     Next
-    Godina = Now.Year
-    putD = "\EVRILIX\KASA" & Godina & ".MDB"
-    NovaBaza(putD, File.ReadAllText(Shema()))
-    OtvoriBazu()
-    Parametri()
+    NovaBaza("\EVRILIX\KASA" & Now.Year & ".MDB", File.ReadAllText(Shema()))
+    Glavni = New frmKasaMeni
+    Glavni.Show()
     For Each put As String In {vPutKa, vPutIz, vPutKOMANDI, vPutArhiva, Par5, Par6}
       Directory.CreateDirectory(put)
     Next
@@ -64,47 +64,4 @@ Public Module TestBaza
     Loop
     Return Path.Combine(d, "src", "KasaSchema.sql")
   End Function
-
-  ''' <summary>frmKasaMeni.Parametri's reads.</summary>
-  Private Sub Parametri()
-    Dim t As New DataTable
-    CitajTabeluC(t, "SELECT * FROM KasaParametri WHERE RedniBroj= 1", " ")
-    vlngSIFRA_FIRME = RedWc.Item("Firma")
-    vlngSIFRA_RAC = RedWc.Item("Objekat")
-    vlngOdeljenje = RedWc.Item("Odeljenje")
-    vlngKasa = RedWc.Item("Kasa")
-    vTipKase = RedWc.Item("TipKase")
-    vZaokruzi = RedWc.Item("Zaokruziti")
-    vFioka = RedWc.Item("Fioka")
-    vDuzinaNaziva = RedWc.Item("DuzinaNaziva")
-    vPrviRedDis = RedWc.Item("PrviRedDispeja")
-    vDrugiRedDis = RedWc.Item("DrugiRedDisplaja")
-    vSistamKartica = RedWc.Item("SistemPlatnihKartica")
-    vPutKa = RedWc.Item("PutKaKasi")
-    vPutIz = RedWc.Item("PutIzKase")
-    vPutKOMANDI = RedWc.Item("PutZaKomande")
-    vPutArhiva = RedWc.Item("PutZaArhivu")
-    Par2 = RedWc.Item("Par2")
-    Par3 = RedWc.Item("Par3")
-    Par4 = Val(RedWc.Item("Par4"))
-    Par5 = RedWc.Item("Par5")
-    Par6 = RedWc.Item("Par6")
-    Par7 = RedWc.Item("Par7")
-    If Val(Par7) = 0 Then Par7 = "3"
-    Par8 = RedWc.Item("Par8")
-    If Val(Par8) = 0 Then Par8 = "4"
-    Par9 = RedWc.Item("Par9")
-    t.Clear()
-    If Not DaLiPostojiTabela("KasaParametri2") Then PraviTabeluKasaParametri2()
-    CitajTabeluC(t, "SELECT * FROM KasaParametri2 WHERE RedniBroj= 1", " ")
-    vKasaVeleprodaja = 0
-    vSifraMagVele = 0
-    vPrenosSamoInternihRacuna = 0
-    CitajTabelu(t, "SELECT * FROM MatFirma WHERE Sifra=" & vlngSIFRA_FIRME, " ")
-    vlngSIFRA_FIRME = RedW.Item("Sifra")
-    vlngSifarnik = RedW.Item("Sifarnik")
-    vstrPDV_FIRME = RedW.Item("PDV")
-    vstrIME_FIRME = RedW.Item("Naziv")
-    TipFakture = RedW.Item("Rez1")
-  End Sub
 End Module
