@@ -15,16 +15,25 @@ Public Class frmMatTabela
         ' The SS pair, which no other screen holds: the customers open from an invoice in the
         ' middle of a sale, whose lines are saved through myAdapter1.
         CitajTabeluSS(myTable1, "SELECT * FROM " & ImeTabele, " ")
+        ' Mono's grid loses the rows typed into its own new row (off in the Designer): a new row
+        ' is typed into this empty one, which Upisi leaves out while it stays empty.
+        myTable1.Rows.Add()
         DataGridView1.DataSource = myTable1
     End Sub
 
     Private Sub cmdUpisi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpisi.Click
         DataGridView1.EndEdit()
-        ' A row typed into the grid's new row is in the table only once its edit ends.
-        If DataGridView1.IsCurrentRowDirty Then BindingContext(myTable1).EndCurrentEdit()
+        ' The row in edit is in the table only once its edit ends (Mono holds the first row in one).
+        BindingContext(myTable1).EndCurrentEdit()
+        For Each red As DataRow In myTable1.Select("", "", DataViewRowState.Added)
+            If Array.TrueForAll(red.ItemArray, Function(v) IsDBNull(v)) Then red.Delete()
+        Next
         Try
             myAdapterSS.Update(myTable1)
             CitajTabeluSS(myTable1, "SELECT * FROM " & ImeTabele, " ")
+            myTable1.Rows.Add()
+            ' Clicked in the middle of an edit, Upisi left Mono's keys with the closed editing box.
+            DataGridView1.Focus()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "GRESKA", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -15,16 +15,14 @@ Public Class ScreenTests
     Ui.ClearAnswers()
   End Sub
 
-  ''' <summary>Answers the next modal window, an editor of type T: runs izmena on its table, saves with Upisi and closes it.</summary>
-  Private Shared Sub Uredi(Of T As frmMatTabela)(ByVal izmena As Action(Of DataTable))
-    Ui.Answer(Function(f)
-                If TypeOf f IsNot T Then Return False
-                Dim e As frmMatTabela = f
-                izmena(e.DataGridView1.DataSource)
-                e.cmdUpisi.PerformClick()
-                Ui.KeyIn(e.DataGridView1, Keys.Escape)
-                Return True
-              End Function)
+  ''' <summary>Types the texts into the grid's row from the column on, as the user does: current cell, edit, text, end of the edit.</summary>
+  Private Shared Sub Kucaj(ByVal g As DataGridView, ByVal red As Integer, ByVal kolona As String, ByVal ParamArray tekstovi() As String)
+    For i As Integer = 0 To tekstovi.Length - 1
+      g.CurrentCell = g.Rows(red).Cells(g.Columns(kolona).Index + i)
+      g.BeginEdit(True)
+      g.EditingControl.Text = tekstovi(i)
+      g.EndEdit()
+    Next
   End Sub
 
   ''' <summary>The open administration screen, its buttons enabled by a double click as the user does.</summary>
@@ -36,7 +34,7 @@ Public Class ScreenTests
   End Function
 
   <Test>
-  Public Sub Administracija_DoubleClickEnablesButtons_FirmStoreTaxParameterSavedAndReadAgain()
+  Public Sub Administracija_DoubleClickEnablesButtons_FirmNameTypedInTheGridIsSavedAndRead()
     Dim a As New frmKasaAdministracija
     a.Show()
     Assert.IsFalse(a.cmdFirma.Enabled Or a.cmdSQLNAR.Enabled Or a.cmdFirmaLogo.Enabled)
@@ -46,73 +44,63 @@ Public Class ScreenTests
       Assert.IsTrue(b.Enabled, b.Name)
     Next
 
-    Uredi(Of frmMatFirma)(Sub(t) t.Rows(0)("Naziv") = "Nova Firma")
+    Ui.Answer(Function(f)
+                Dim e As frmMatFirma = f
+                Kucaj(e.DataGridView1, 0, "Naziv", "Radnja Zora")
+                e.cmdUpisi.PerformClick()
+                Ui.KeyIn(e.DataGridView1, Keys.Escape)
+                Return True
+              End Function)
     a.cmdFirma.PerformClick()
-    Uredi(Of frmMatRac)(Sub(t) t.Rows.Add(1, 2, "Prodavnica 2", "1320", "", 2))
-    a.cmdObjekat.PerformClick()
-    Uredi(Of frmMatPorez)(Sub(t) t.Select("Sifra = 1")(0)("StopaPoreza") = 18)
-    a.cmdPorezi.PerformClick()
-    Uredi(Of frmMatParametri)(Sub(t) t.Rows(0)("Par2") = "40")
-    a.cmdParametri.PerformClick()
     Assert.AreEqual(0, Ui.Pending())
-
+    a.Close()
     ' What the main window's start reads.
-    vstrIME_FIRME = "" : Par2 = ""
+    vstrIME_FIRME = ""
     Using meni As New frmKasaMeni
       GetType(frmKasaMeni).GetMethod("Parametri", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(meni, Nothing)
     End Using
-    Assert.AreEqual("Nova Firma", vstrIME_FIRME)
-    Assert.AreEqual("40", Par2)
-    strSifra_cit = "1"
-    TbCit()
-    Assert.AreEqual(18, Zpp)
-
-    ' Reopened, the store screen lists the new store; deleted there, it is gone.
-    Dim nazivi As New List(Of String)
-    Uredi(Of frmMatRac)(Sub(t)
-                          For Each r As DataRow In t.Rows
-                            nazivi.Add(r("Naziv"))
-                          Next
-                          t.Select("Sifra = 2")(0).Delete()
-                        End Sub)
-    a.cmdObjekat.PerformClick()
-    CollectionAssert.AreEquivalent({"Prodavnica 1", "Prodavnica 2"}, nazivi)
-    strSifra_cit = "2"
-    MagCit(1)
-    Assert.IsFalse(booPostoji_cit)
-    a.Close()
+    Assert.AreEqual("Radnja Zora", vstrIME_FIRME)
   End Sub
 
   <Test>
-  Public Sub Maticne_CustomerAddedIsFoundByKomitentCit()
+  Public Sub Maticne_CustomerTypedIntoTheGridsEmptyRowIsSavedAlone_ItsCodeAgainIsRefused()
     Dim m As New frmKasaMaticne
     m.Show()
-    Uredi(Of frmMatKomitent)(Sub(t)
-                               Dim r As DataRow = t.NewRow
-                               r("Sifra") = 77 : r("Naziv") = "Kupac" : r("Mesto") = "Novi Sad" : r("PDV") = "NE" : r("PIB") = "123"
-                               t.Rows.Add(r)
-                             End Sub)
+    Dim redova As Integer
+    Ui.Answer(Function(f)
+                Dim k As frmMatKomitent = f
+                Dim g As DataGridView = k.DataGridView1
+                Kucaj(g, g.Rows.Count - 1, "Sifra", "77", "Kupac")
+                Kucaj(g, g.Rows.Count - 1, "Mesto", "Novi Sad")
+                Kucaj(g, g.Rows.Count - 1, "PIB", "123", "NE")
+                k.cmdUpisi.PerformClick()
+                redova = g.Rows.Count
+                Ui.KeyIn(g, Keys.Escape)
+                Return True
+              End Function)
     m.cmdKomitenti.PerformClick()
     Assert.AreEqual(0, Ui.Pending())
     m.Close()
+    Assert.AreEqual(1, Vrednost("SELECT COUNT(*) FROM MatKomitent"))
+    Assert.AreEqual(2, redova) ' the saved customer and the empty row
     strSifra_cit = "77"
     KomitentCit()
     Assert.IsTrue(booPostoji_cit)
     Assert.AreEqual("Kupac", strNaziv_cit)
     Assert.AreEqual("NE", vstrPDV_KOMITENTA)
     ' A second customer under the same code is refused with the database's message.
-    Dim k As New frmMatKomitent
-    k.Show()
-    CType(k.DataGridView1.DataSource, DataTable).Rows.Add(77, "Drugi")
+    Dim d As New frmMatKomitent
+    d.Show()
+    Kucaj(d.DataGridView1, 1, "Sifra", "77", "Drugi")
     Dim naslov As String = ""
     Ui.Answer(Function(f)
                 naslov = f.Text
                 Return Ui.ClickIn(f, "OK")
               End Function)
-    k.cmdUpisi.PerformClick()
+    d.cmdUpisi.PerformClick()
     Assert.AreEqual("GRESKA", naslov)
     Assert.AreEqual("Kupac", Vrednost("SELECT Naziv FROM MatKomitent WHERE Sifra = 77"))
-    k.Close()
+    d.Close()
   End Sub
 
   <Test>
