@@ -34,7 +34,7 @@ Public Class ScreenTests
   End Function
 
   <Test>
-  Public Sub Administracija_DoubleClickEnablesButtons_FirmNameTypedInTheGridIsSavedAndRead()
+  Public Sub Administracija_DoubleClickEnablesButtons_FirmStoreParametersAndTaxTypedInTheGridAreSavedAndRead()
     Dim a As New frmKasaAdministracija
     a.Show()
     Assert.IsFalse(a.cmdFirma.Enabled Or a.cmdSQLNAR.Enabled Or a.cmdFirmaLogo.Enabled)
@@ -44,14 +44,21 @@ Public Class ScreenTests
       Assert.IsTrue(b.Enabled, b.Name)
     Next
 
-    Ui.Answer(Function(f)
-                Dim e As frmMatFirma = f
-                Kucaj(e.DataGridView1, 0, "Naziv", "Radnja Zora")
-                e.cmdUpisi.PerformClick()
-                Ui.KeyIn(e.DataGridView1, Keys.Escape)
-                Return True
-              End Function)
-    a.cmdFirma.PerformClick()
+    ' Each editor from its button: the texts typed from the column on, in the row (-1: the empty row at the bottom), then Upisi.
+    Dim Uredi = Sub(dugme As Button, red As Integer, kolona As String, tekstovi As String())
+                  Ui.Answer(Function(f)
+                              Dim g As DataGridView = CType(f, frmMatTabela).DataGridView1
+                              Kucaj(g, If(red < 0, g.Rows.Count - 1, red), kolona, tekstovi)
+                              CType(f, frmMatTabela).cmdUpisi.PerformClick()
+                              Ui.KeyIn(g, Keys.Escape)
+                              Return True
+                            End Function)
+                  dugme.PerformClick()
+                End Sub
+    Uredi(a.cmdFirma, 0, "Naziv", {"Radnja Zora"})
+    Uredi(a.cmdObjekat, -1, "Firma", {"1", "2", "Magacin 2"})
+    Uredi(a.cmdParametri, 0, "Odeljenje", {"4"})
+    Uredi(a.cmdPorezi, 0, "StopaPoreza", {"18"})
     Assert.AreEqual(0, Ui.Pending())
     a.Close()
     ' What the main window's start reads.
@@ -60,6 +67,11 @@ Public Class ScreenTests
       GetType(frmKasaMeni).GetMethod("Parametri", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(meni, Nothing)
     End Using
     Assert.AreEqual("Radnja Zora", vstrIME_FIRME)
+    Assert.AreEqual(4, vlngOdeljenje)
+    Assert.AreEqual("Magacin 2", Vrednost("SELECT Naziv FROM MatRac WHERE Firma = 1 AND Sifra = 2"))
+    strSifra_cit = "1"
+    TbCit()
+    Assert.AreEqual(18, Zpp)
   End Sub
 
   <Test>
