@@ -29,7 +29,27 @@ Module Mobule1
 
   Public vstrCONNECTION_STRING As String
 
-  Public NazivForme As New Form
+  ' The screen that Skok, Nazad, BrisiFormu and the like work on: a screen sets it in its Load or Activated.
+  ' Under Mono a screen gets no Activated when a dialog that it opened closes: ShowDialog disables it, so it
+  ' is never deactivated. The dialog's closing enables it again, and then it runs its Activated here, as it
+  ' does on Windows as the dialog closes.
+  Private mNazivForme As New Form
+  Public Property NazivForme As Form
+    Get
+      Return mNazivForme
+    End Get
+    Set(ByVal value As Form)
+      mNazivForme = value
+      RemoveHandler value.EnabledChanged, AddressOf PosleDijaloga
+      AddHandler value.EnabledChanged, AddressOf PosleDijaloga
+    End Set
+  End Property
+
+  Private Sub PosleDijaloga(ByVal sender As Object, ByVal e As EventArgs)
+    Dim f As Form = DirectCast(sender, Form)
+    If f.Enabled AndAlso f.Visible Then GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+  End Sub
+
   Public NazivFormeGrid, frmForma As Form
   Public putD, strDIR As String
 

@@ -105,10 +105,10 @@ Public Class SaleTests
     Assert.That(Cekaj(Function() Not F.IsDisposed AndAlso F.Text.Contains("Fiskalnog")), "the cash screen did not start a receipt")
   End Sub
 
-  ''' <summary>A key on the cash screen; the screen is active again after any window the key opened.</summary>
+  ''' <summary>A key on the cash screen. No Activated is raised on the screen after a window that the key
+  ''' opened has closed: Mono raises none there either.</summary>
   Private Sub Tipka(ByVal ctl As Control, ByVal k As Keys)
     Pazi(Sub() Ui.Key(ctl, k))
-    If Not F.IsDisposed Then Ui.Activate(F)
   End Sub
 
   ''' <summary>Rings up a known code with its quantity.</summary>
@@ -276,7 +276,7 @@ Public Class SaleTests
   End Sub
 
   <Test>
-  Public Sub Pay_CashChequeAndCard_SavedWithPaymentsAndFiscalNumber_NextReceiptStarts_F9ListsIt()
+  Public Sub Pay_CashChequeAndCard_SavedWithPaymentsAndFiscalNumber_NextCustomerServed_F9ListsThem()
     Otvori()
     Kucaj("100", "2")
     Kucaj("200")
@@ -295,7 +295,13 @@ Public Class SaleTests
     StringAssert.Contains("Racun broj : 2", F.Text)
     StringAssert.Contains("Broj Fiskalnog isecka 2", F.Text)
     Assert.AreEqual("0.00", F.lblSvega.Text)
-    ' F9: the receipts, with the one just saved.
+    ' The next customer on the same screen: receipt 2, fiscal receipt 2.
+    Kucaj("200")
+    Plati("120")
+    Assert.AreEqual(7, Broj("SELECT COUNT(*) FROM KasaRacun WHERE BrojRacuna = 2 AND BrojFiskala = 2"))
+    StringAssert.Contains("FISKALNI ISECAK BR. 2", Traka())
+    StringAssert.Contains("Racun broj : 3", F.Text)
+    ' F9: the receipts, the newest first, with the two just saved; then the next one is rung up.
     Dim redovi As Integer = -1, prvi As Object = Nothing
     Odgovor(Of frmGridDok)(Sub(g)
                              Ui.Activate(g)
@@ -304,8 +310,10 @@ Public Class SaleTests
                              g.cmdKraj.PerformClick()
                            End Sub)
     Tipka(F.T1, Keys.F9)
-    Assert.AreEqual(1, redovi)
-    Assert.AreEqual(1, prvi)
+    Assert.AreEqual(2, redovi)
+    Assert.AreEqual(2, prvi)
+    Kucaj("100")
+    Assert.AreEqual("50.00", F.lblSvega.Text)
   End Sub
 
   <Test>
@@ -343,8 +351,11 @@ Public Class SaleTests
     Assert.AreEqual(0, Broj("SELECT COUNT(*) FROM KasaRacunRadni"))
     Assert.IsFalse(File.Exists(vPutIz & "\ABC_001.ERR"))
     StringAssert.DoesNotContain("FISKALNI ISECAK", Traka())
-    StringAssert.Contains("Racun broj : 2", F.Text)
-    StringAssert.Contains("Broj Fiskalnog isecka 1", F.Text)
+    ' The next customer's receipt is number 2, and fiscal number 1 is still free. (The title keeps the old
+    ' numbers: the screen's Activated set it as the wait screen closed, and the cancellation sets none.)
+    Kucaj("200")
+    Assert.AreEqual(2, Broj("SELECT BrojRacuna FROM KasaRacunRadni"))
+    Assert.AreEqual(1, Broj("SELECT BrojFiskala FROM KasaRacunRadni"))
   End Sub
 
   ''' <summary>One line of a receipt left in the working table (and, once sent, in KasaRacun).</summary>
@@ -420,6 +431,9 @@ Public Class SaleTests
     Assert.AreEqual("100.00", F.lblSvega.Text)
     Assert.AreEqual(1, F.DataGridView1.RowCount)
     Assert.AreEqual(2, Broj("SELECT Kolicina FROM KasaRacunRadni WHERE BrojRacuna = 1 AND SifraArtikla = '100'"))
+    ' Ringing up goes on after the recall.
+    Kucaj("200")
+    Assert.AreEqual("220.00", F.lblSvega.Text)
   End Sub
 
   <Test>
@@ -452,6 +466,9 @@ Public Class SaleTests
     Tipka(F.T1, Keys.F8)
     Assert.IsTrue(cenovnik)
     Assert.AreEqual(0, Ui.Pending())
+    ' After the price list the next line is numbered in the receipt again.
+    Kucaj("100")
+    Assert.AreEqual(2, Broj("SELECT MAX(BrojStavke) FROM KasaRacunRadni"))
   End Sub
 
   <Test>

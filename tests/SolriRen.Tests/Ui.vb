@@ -19,7 +19,8 @@ Public Module Ui
     GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
   End Sub
 
-  ''' <summary>Raises Activated, as a window manager's focus does (Xvfb has none).</summary>
+  ''' <summary>Raises Activated on a newly shown form, as a window manager's focus does (Xvfb has none); never on a
+  ''' screen after a dialog it opened has closed, where Mono raises none.</summary>
   Public Sub Activate(ByVal f As Form)
     GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
   End Sub
