@@ -1,18 +1,11 @@
 ''' <summary>
-''' The invoice of TipFakture 104: the receipt's item lines of KasaRacun (below 1000) with their
-''' discount, and the note passed as parameter "Proba".
-''' Above the lines: the firm, the customer, and the invoice number, fiscal number and due date
-''' that frmFaktura wrote into the receipt's rows.
+''' The invoice of TipFakture 104: the standard invoice (rptFaktura) whose item lines also show their
+''' discount.
 ''' </summary>
 Public Class rptFaktura104
-    Inherits CrystalDecisions.CrystalReports.Engine.ReportDocument
+    Inherits rptFaktura
 
     Public Sub New()
-        TableName = "KasaRacun"
-        Query = "SELECT KasaRacun.*, MatFirma.Naziv AS NazivFirme, MatKomitent.Naziv AS Kupac, MatKomitent.Adresa, MatKomitent.Mesto, MatKomitent.PIB " &
-                "FROM (KasaRacun LEFT JOIN MatKomitent ON KasaRacun.SifraKomitenta = MatKomitent.Sifra) LEFT JOIN MatFirma ON KasaRacun.Firma = MatFirma.Sifra"
-        HeaderNames = {"NazivFirme", "Kupac", "Adresa", "Mesto", "PIB", "BrojFakture", "BrojFiskala", "ValutaPlacanja"}
-        DetailRows = "BrojStavke < 1000"
         FieldNames = {"SifraArtikla", "NazivArtikla", "Kolicina", "CenaPrePopusta", "PopustProcenat", "PopustVrednost", "Cena", "Vrednost"}
     End Sub
 End Class
