@@ -1231,6 +1231,19 @@ Prodji:
 
   End Sub
   '-------------------------------------------------------------------------------------------------------------------------------------------
+  ''' <summary>
+  ''' Disposes a closed form. A dialog is disposed once ShowDialog has let its window go: one that closes itself
+  ''' as it opens (in its Load or on its first focus) closes inside Mono's ShowDialog before the modal loop takes
+  ''' its window, and disposed there it would end the program.
+  ''' </summary>
+  Public Sub DisposeForma(ByVal KojaForma As Form)
+    If KojaForma.Modal Then
+      AddHandler KojaForma.HandleDestroyed, Sub() KojaForma.BeginInvoke(New MethodInvoker(AddressOf KojaForma.Dispose))
+    Else
+      KojaForma.Dispose()
+    End If
+  End Sub
+  '-------------------------------------------------------------------------------------------------------------------------------------------
 
   Public Sub TRAZI1(ByVal e As System.EventArgs, ByVal TekstBox As String, ByVal Konto As String)
 

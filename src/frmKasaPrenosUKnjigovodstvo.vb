@@ -9,7 +9,7 @@ Public Class frmKasaPrenosUKnjigovodstvo
 
     Private Sub frmPrenosUKnjigovodstvo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         CloseMinForma(Me)
-        Me.Dispose()
+        DisposeForma(Me)
 
     End Sub
 

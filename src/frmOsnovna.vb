@@ -1069,7 +1069,7 @@ Public Class frmOsnovna
 
     Private Sub frmOsnovna_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         CloseMinForma(Me)
-        Me.Dispose()
+        DisposeForma(Me)
 
     End Sub
 

@@ -141,4 +141,75 @@ Public Class StartTests
     Assert.IsTrue(Meni.IsDisposed)
     Assert.AreEqual("dd.MM.yyyy", Sacuvan())
   End Sub
+
+  ''' <summary>Clicks the button of the topmost modal window, the one over the screen that opened it.</summary>
+  Private Shared Sub Odgovor(ByVal dugme As String)
+    Ui.Answer(Function(f) Ui.ClickIn(Ui.Top(), dugme))
+  End Sub
+
+  ''' <summary>KASA from the main window, as the user clicks it: gives back once the cash screen has closed, and
+  ''' lets the main window's message loop run as it does before the next click.</summary>
+  Private Sub Kasa()
+    Meni.cmdKasa.PerformClick()
+    Application.DoEvents()
+    Assert.AreEqual(0, Ui.Pending(), "message")
+    Assert.IsFalse(Application.OpenForms.OfType(Of frmOsnovna)().Any(), "cash screen closed")
+    Assert.IsTrue(Meni.Enabled AndAlso Meni.Visible, "back on the main window")
+  End Sub
+
+  <Test>
+  Public Sub ScreensThatCloseAsTheyOpen_GoBackToTheScreenThatOpenedThem()
+    Otvori()
+    Meni.T1.Text = "1"
+    Ui.Key(Meni.T1, Keys.Enter)
+    Meni.T2.Text = "1"
+    Ui.Key(Meni.T2, Keys.Enter)
+    ' The link has ended.
+    Odgovor("OK")
+    Kasa()
+    ' A receipt left waiting for the printer, not printed.
+    Dim link As Process = Process.Start(New ProcessStartInfo(Path.Combine(TestContext.CurrentContext.TestDirectory, "KasaLink"),
+      String.Join(" ", vTipKase, vPutKa, vPutIz, vPutKOMANDI, vPutArhiva, "\EVRILIX").Replace("\", "/")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Try
+      File.WriteAllText(vPutIz & "\ABC_001.OK", ",1")
+      Odgovor("No")
+      Kasa()
+      File.Delete(vPutIz & "\ABC_001.OK")
+      ' With the link running the sale starts.
+      Ui.Answer(Function(f)
+                  If Not f.Text.Contains("Fiskalnog") Then Return False
+                  f.Close()
+                  Return True
+                End Function)
+      Kasa()
+    Finally
+      link.Kill()
+      link.WaitForExit()
+    End Try
+
+    ' RAZMENA: to the accounting program with no removable drive, then Esc on RAZMENA.
+    Dim razmena As frmRazmenaPodataka = Nothing
+    Ui.Answer(Function(f)
+                razmena = f
+                f.BeginInvoke(New Action(AddressOf razmena.cmdOdnesiK.PerformClick))
+                Return True
+              End Function)
+    Odgovor("OK")
+    Ui.Answer(Function(f)
+                If Ui.Top() IsNot razmena OrElse Not razmena.Enabled Then Return False
+                Ui.KeyIn(razmena.cmdOdnesiK, Keys.Escape)
+                Return True
+              End Function)
+    Meni.cmdRazmena.PerformClick()
+    Assert.AreEqual(0, Ui.Pending(), "messages")
+    Assert.IsTrue(razmena.IsDisposed)
+
+    ' Last year's database: the cash screen refuses it.
+    File.Copy("/EVRILIX/KASA" & Now.Year & ".MDB", "/EVRILIX/KASA2015.MDB")
+    Meni.T1.Text = "2015"
+    Ui.Click("OK")
+    Ui.Key(Meni.T1, Keys.F8)
+    Odgovor("OK")
+    Kasa()
+  End Sub
 End Class
