@@ -37,11 +37,8 @@ Public Class SaleTests
     ZaustaviLink()
   End Sub
 
-  ''' <summary>Starts the link of this register type on the parameters' folders, as the start command does.</summary>
   Private Sub PokreniLink()
-    Dim argumenti As String = String.Join(" ", vTipKase, vPutKa, vPutIz, vPutKOMANDI, vPutArhiva, "\EVRILIX")
-    ' Mono's argument parsing drops a backslash, so the paths go with slashes.
-    Link = Process.Start(New ProcessStartInfo(Path.Combine(TestContext.CurrentContext.TestDirectory, "KasaLink"), argumenti.Replace("\", "/")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Link = TestBaza.PokreniLink()
   End Sub
 
   Private Sub ZaustaviLink()

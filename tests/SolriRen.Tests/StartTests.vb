@@ -168,8 +168,7 @@ Public Class StartTests
     Odgovor("OK")
     Kasa()
     ' A receipt left waiting for the printer, not printed.
-    Dim link As Process = Process.Start(New ProcessStartInfo(Path.Combine(TestContext.CurrentContext.TestDirectory, "KasaLink"),
-      String.Join(" ", vTipKase, vPutKa, vPutIz, vPutKOMANDI, vPutArhiva, "\EVRILIX").Replace("\", "/")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Dim link As Process = PokreniLink()
     Try
       File.WriteAllText(vPutIz & "\ABC_001.OK", ",1")
       Odgovor("No")

@@ -57,6 +57,13 @@ Public Module TestBaza
     Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
   End Function
 
+  ''' <summary>Starts the link of this register type on the parameters' folders, as the start command does.</summary>
+  Public Function PokreniLink() As Process
+    Dim argumenti As String = String.Join(" ", vTipKase, vPutKa, vPutIz, vPutKOMANDI, vPutArhiva, "\EVRILIX")
+    ' Mono's argument parsing drops a backslash, so the paths go with slashes.
+    Return Process.Start(New ProcessStartInfo(Path.Combine(TestContext.CurrentContext.TestDirectory, "KasaLink"), argumenti.Replace("\", "/")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+  End Function
+
   Private Function Shema() As String
     Dim d As String = TestContext.CurrentContext.TestDirectory
     Do Until File.Exists(Path.Combine(d, "src", "KasaSchema.sql"))
