@@ -585,7 +585,7 @@ Prodji:
     CenaIzmena = Format(Val(Cena) * 100, "00")
     ' An empty name writes no element, so a closing call can pass an empty name just to finish
     ' the file.
-    If Len(Naziv) > 0 Then Pisac.WriteLine("  <DATA PLU='" & Plu & "' DESC='" & Naziv & "' VAT='" & Tarifa & "' BCR='" & BarCode & "' PRC='" & CenaIzmena & "' DEP='" & DEP & "' MES='" & JedinicaMere & "' AMN='" & Kolicina & "' CMD='" & Komanda & "' />")
+    If Len(Naziv) > 0 Then Pisac.WriteLine("  <DATA PLU='" & Plu & "' DESC='" & System.Security.SecurityElement.Escape(Naziv) & "' VAT='" & Tarifa & "' BCR='" & BarCode & "' PRC='" & CenaIzmena & "' DEP='" & DEP & "' MES='" & JedinicaMere & "' AMN='" & Kolicina & "' CMD='" & Komanda & "' />")
 
 
     If OtvoriZatvori = 2 Or OtvoriZatvori = 3 Then
@@ -1139,11 +1139,16 @@ Prodji:
     ' Receive strings from a serial port.
     Dim Incoming As String
     Dim Returnstring As String = ""
-    ' Opens COM1 with default settings for this call only. ReadLine blocks until a full line
-    ' arrives.
+    ' Opens COM1 with default settings for this call only. ReadLine waits up to ten seconds for a
+    ' full line; when none comes, the sender has stopped and the reading ends.
     Using com1 As IO.Ports.SerialPort = My.Computer.Ports.OpenSerialPort("COM1")
+      com1.ReadTimeout = 10000
       Do
-        Incoming = com1.ReadLine()
+        Try
+          Incoming = com1.ReadLine()
+        Catch ex As TimeoutException
+          Incoming = Nothing
+        End Try
         If Incoming Is Nothing Then
           Exit Do
         Else
@@ -1192,6 +1197,7 @@ Prodji:
       If Position <> 0 Then
         GetUserLocaleInfo = Left$(lpLCDataVar, Position - 1)
         StariFormatDatuma = GetUserLocaleInfo
+        Exit Function
       End If
     End If
 
@@ -1377,7 +1383,7 @@ Prodji:
 
             Linija = sr.ReadLine
 
-            If BrojacLinija > 5 And BrojacLinija < 8 Then
+            If BrojacLinija > 5 And BrojacLinija < 10 Then
               ' Lines are counted from zero. Each value drops the first 14 and the last 4
               ' characters of its line, leaving what lies between the fixed prefix and the
               ' closing text.

@@ -134,6 +134,7 @@ Public Class frmFaktura
                     Case "T2", "T3", "T4"
                         If vbooZapisPostoji Then
                             Call BrisiZapis()
+                            If vbooZapisPostoji Then Exit Sub
                             BrisiFormu(0)
                             StojiNaTB.Enabled = False
                             T1.Enabled = True
@@ -259,7 +260,7 @@ Public Class frmFaktura
         ' Konto 2020 expects payment row 2001. The warning comes after the rows are already saved,
         ' so nothing is undone.
         If T5.Text = "2020" Then
-            If KakoJePlacenRacun = 2001 Then
+            If Val(KakoJePlacenRacun) = 2001 Then
             Else : MsgBox("FISKALNI RACUN NIJE PLACEN CEKOM !!!!!", MsgBoxStyle.Critical, " IZVBRISITE BEZGOTOVINSKI RACUN ODNOSNO KONTO 2020")
 
             End If

@@ -159,12 +159,14 @@ Partial Public Class frmGridDok
         IzabranaSifra = SadrzajCelije
     End Sub
 
+	Private Sub DataGridView1_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles DataGridView1.PreviewKeyDown
+		' Enter moves the current cell down one row before KeyUp, except on the last row, so the
+		' chosen row is taken before the key moves it.
+		If e.KeyCode = System.Windows.Forms.Keys.Enter Then inde = Ee.RowIndex
+	End Sub
+
 	Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
 		If e.KeyCode = System.Windows.Forms.Keys.Enter Then
-			inde = 0
-			' By the time KeyUp fires, Enter has already moved the current cell down one row, so
-			' the row above is the one chosen. On the first row this gives -1 and nothing opens.
-			inde = Ee.RowIndex - 1
 			If inde < 0 Then Exit Sub
 			SadrzajCelije = DataGridView1.Rows(inde).Cells(0).Value
 			dblIznosRacuna = DataGridView1.Rows(inde).Cells(2).Value

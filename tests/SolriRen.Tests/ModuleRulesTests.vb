@@ -102,6 +102,34 @@ Public Class ModuleRulesTests
   End Sub
 
   <Test>
+  Public Sub PosaljiNaKasuHCP_NameWithApostropheAndAmpersandReadBackFromTheArticlesFile()
+    vTipKase = "HCPKasa"
+    vstrPDV_FIRME = "NE"
+    vPutKa = "\EVRILIX\HcpProba"
+    Directory.CreateDirectory(vPutKa)
+    Try
+      PosaljiNaKasuHCP(3, "101", "Sok 'Jabuka' & kruska :kom", "1", "", "12.5", "", "kom", "", "I")
+      Dim artikal As Xml.Linq.XElement = Xml.Linq.XDocument.Parse(File.ReadAllText("\EVRILIX\HCPART.xml")).Root.Element("DATA")
+      Assert.AreEqual("Sok 'Jabuka' & kruska :kom", artikal.Attribute("DESC").Value)
+      Assert.AreEqual("1250", artikal.Attribute("PRC").Value)
+    Finally
+      Directory.Delete(vPutKa, True)
+    End Try
+  End Sub
+
+  <Test>
+  Public Sub KomandaCitaj_BROJ_RACUNA_NumberFromTheFourBytesOfTheReplyLowestFirst()
+    Dim odgovor As New List(Of String)
+    For Each bajt As String In {"0", "0", "0", "0", "0", "0", "16", "2", "1", "0"}
+      odgovor.Add("<BYTE INDEX=1>" & bajt & "</B>")
+    Next
+    File.WriteAllLines("\EVRILIX\user_command_reply.xml", odgovor)
+    KomandaCitaj("\EVRILIX\user_command_reply.xml", "BROJ_RACUNA")
+    Assert.AreEqual(16 + 2 * 256 + 65536, BrojFiskalnogIsecka)
+    Assert.IsFalse(File.Exists("\EVRILIX\user_command_reply.xml"))
+  End Sub
+
+  <Test>
   Public Sub NadjiBrojFiskalnog_FP550_NumberAfterTheCommaOfTheOkFile()
     vTipKase = "FP550"
     File.WriteAllText("\EVRILIX\ABC_001.OK", ",123")
