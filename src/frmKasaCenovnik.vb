@@ -52,10 +52,10 @@ Public Class frmKasaCenovnik
                         Else
                             PrikaziZapis(StojiNaTB.Text)
                             ' TraziIz keeps its value until the next F2. This prefill runs only
-                            ' when the code is not yet in KasaCenovnik and the lookup returned a
-                            ' code.
+                            ' when the code is not yet in KasaCenovnik and is the code the lookup
+                            ' returned, not one typed by hand afterwards.
                             If TraziIz = True Then
-                                If Len(IzabranaSifra) <> 0 Then
+                                If IzabranaSifra = T1.Text Then
                                     If vbooZapisPostoji = False Then
                                         ' Reads the article from MatArtikla in the year's database
                                         ' file under Par5. Single quotes are doubled so the code
@@ -194,10 +194,11 @@ Public Class frmKasaCenovnik
                         End If
                         Skok(StojiNaTB)
                     Case "T14"
+                        ' An empty or 0 year clears the date.
+                        DatKal1 = ""
                         If Val(StojiNaTB.Text) > 0 Then
                             ' The date is built as month/day/year and parsed by IsDate and
-                            ' DateValue in the current culture. DatKal1 changes only when a
-                            ' non-zero year is entered or a stored date is loaded.
+                            ' DateValue in the current culture.
                             DatKal1 = T13.Text & "/" & T12.Text & "/" & T14.Text
                             If Not IsDate(DatKal1) Then
                                 Exit Sub
@@ -219,6 +220,7 @@ Public Class frmKasaCenovnik
                         End If
                         Skok(StojiNaTB)
                     Case "T17"
+                        DatKal2 = ""
                         If Val(StojiNaTB.Text) > 0 Then
                             DatKal2 = T16.Text & "/" & T15.Text & "/" & T17.Text
                             If Not IsDate(DatKal2) Then
@@ -246,6 +248,7 @@ Public Class frmKasaCenovnik
                         End If
                         Skok(StojiNaTB)
                     Case "T20"
+                        DatKal3 = ""
                         If Val(StojiNaTB.Text) > 0 Then
                             DatKal3 = T19.Text & "/" & T18.Text & "/" & T20.Text
                             If Not IsDate(DatKal3) Then
@@ -299,6 +302,8 @@ Public Class frmKasaCenovnik
                     Case "T2", "T3", "T4"
                         If vbooZapisPostoji = True Then
                             BrisiZapis()
+                            ' Answered No: nothing was deleted and the article stays on screen.
+                            If vbooZapisPostoji = True Then Exit Sub
                             BrisiFormu(0)
                             StojiNaTB.Enabled = False
                             T1.Enabled = True
@@ -326,6 +331,8 @@ Public Class frmKasaCenovnik
             vbooZapisPostoji = False
             Exit Sub
         End If
+        ' Cleared first, so that a date this article lacks is not left from the one shown before.
+        BrisiFormu(1)
         Red1 = RedW
         Try
             With Red1
@@ -455,7 +462,7 @@ Public Class frmKasaCenovnik
         Dim Odg As Short
 
         If vbooZapisPostoji = True Then
-            Odg = CShort(MsgBox("Da li ste sigurni ?", CType((MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2), MsgBoxStyle), "Brisanje cene"))
+            Odg = CShort(MsgBox("Da li ste sigurni ?", CType((MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2), MsgBoxStyle), "Brisanje cene"))
             ' 7 is the No result of MsgBox.
             If Odg = 7 Then ' Otkazi
                 Exit Sub
@@ -590,12 +597,20 @@ T16.Enter, T17.Enter, T18.Enter, T18.Enter, T19.Enter, T20.Enter, T21.Enter, T22
     End Sub
 
     Private Sub cmdPosaljiUKasuSve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPosaljiUKasuSve.Click
-        ' After this, myTable1 and BrojRedova describe the whole list, not the article on screen.
+        ' The whole list is read into a table of its own. The article on screen gets its table, row
+        ' and adapter back afterwards, so that a save or a delete still acts on it alone.
+        Dim TabelaArtikla As DataTable = myTable1, RedArtikla As DataRow = Red1
+        Dim BrojArtikla As Integer = BrojRedova, AdapterArtikla As OleDbDataAdapter = myAdapter
+        myTable1 = New DataTable
         gSQL = "SELECT Sifra, Naziv, Tarifa, Cena, Jm FROM KasaCenovnik"
         CitajTabelu(myTable1, gSQL, " ")
         BrojRedova = BrojRedovaW
         Red1 = RedW
         PosaljiNaKasu("N")
+        myTable1 = TabelaArtikla
+        Red1 = RedArtikla
+        BrojRedova = BrojArtikla
+        myAdapter = AdapterArtikla
         MsgBox("Zavrsen prenos u kasu", MsgBoxStyle.OkOnly, "PUNJENJE KASE")
         T1.Enabled = True
         T1.Focus()

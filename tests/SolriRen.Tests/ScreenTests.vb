@@ -273,6 +273,35 @@ Public Class ScreenTests
     Assert.AreEqual(0, Ui.Pending())
     Assert.AreEqual(0, Vrednost("SELECT COUNT(*) FROM KasaCenovnik"))
     StringAssert.Contains("CMD='D'", Artikal())
+
+    ' Discount dates: an article without them, new or loaded after one that has them, keeps none.
+    c.T1.Text = "301"
+    Ui.Key(c.T1, Keys.Enter)
+    Polja(c, "Voda", "kom", "1", "1320", "", "", "40", "", "", "", "1", "2", "26")
+    c.T1.Text = "302"
+    Ui.Key(c.T1, Keys.Enter)
+    Polja(c, "Mleko", "l", "1", "1320", "", "", "90")
+    c.T1.Text = "301"
+    Ui.Key(c.T1, Keys.Enter)
+    Ui.Key(c.T2, Keys.Escape)
+    c.T1.Text = "302"
+    Ui.Key(c.T1, Keys.Enter)
+    Polja(c)
+    Assert.AreEqual(#2/1/2026#, Vrednost("SELECT PopustOd FROM KasaCenovnik WHERE Sifra = '301'"))
+    Assert.AreEqual(1, Vrednost("SELECT COUNT(PopustOd) FROM KasaCenovnik"))
+    Artikal()
+    ' After sending all articles, F11 deletes the one on screen, and only it leaves the register.
+    c.T1.Text = "302"
+    Ui.Key(c.T1, Keys.Enter)
+    Ui.Click("OK")
+    c.cmdPosaljiUKasuSve.PerformClick()
+    StringAssert.Contains("PLU='301'", Artikal())
+    Ui.Click("Yes")
+    Ui.Key(c.T2, Keys.F11)
+    Assert.AreEqual("301", Vrednost("SELECT Sifra FROM KasaCenovnik"))
+    Dim Brisanje As String = Artikal()
+    StringAssert.Contains("PLU='302'", Brisanje)
+    StringAssert.DoesNotContain("PLU='301'", Brisanje)
     c.Close()
   End Sub
 End Class
