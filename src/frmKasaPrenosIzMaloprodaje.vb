@@ -48,6 +48,8 @@ Public Class frmKasaPrenosIzMaloprodaje
         putDoMaloprodaje = Par6 & "\EVRILIX" & Godina & ".mdb"
         If System.IO.File.Exists(putDoMaloprodaje) = False Then
             MsgBox("GODINA IZ koje zelite PRENOS NE POSTOJI", MsgBoxStyle.Information, "Obavestenje")
+            Me.Cursor = Cursors.Default
+            cmdKraj.Enabled = True
             Exit Sub
         End If
         ' OtvoriBazu opens whatever path is in putD. The register path is saved in putDoKase first
@@ -66,6 +68,8 @@ Public Class frmKasaPrenosIzMaloprodaje
                 cnADONet1.Close()
                 putD = putDoKase
                 Call OtvoriBazu()
+                Me.Cursor = Cursors.Default
+                cmdKraj.Enabled = True
                 Exit Sub
             End If
             ' A missing wholesale file only warns. The run continues with the retail tables as
@@ -273,7 +277,7 @@ Public Class frmKasaPrenosIzMaloprodaje
                           "FROM RobNiveM INNER JOIN MatArtikla ON (RobNiveM.SifArtikla = MatArtikla.Sifra) " & _
                           "AND (RobNiveM.Sifarnik = MatArtikla.Firma) WHERE RobNiveM.Firma =" & vlngSIFRA_FIRME & _
                           " AND RobNiveM.Magacin = " & Val(Par4) & _
-                          " AND VP <> 47; UNION ALL " & _
+                          " AND VP <> 47 UNION ALL " & _
                           "SELECT RobOst.Firma, RobOst.SifArtikla, MatArtikla.Naziv, MatArtikla.Jm, MatArtikla.Tb, MatArtikla.Barkod, RobOst.Konto, RobOst.Cena as MpCena, " & _
                           "RobOst.DatDokumenta, RobOst.BrojDokumenta, RobOst.NazivTabele " & _
                           "FROM RobOst INNER JOIN MatArtikla ON (RobOst.SifArtikla = MatArtikla.Sifra) " & _
@@ -458,7 +462,7 @@ Public Class frmKasaPrenosIzMaloprodaje
                     End If
 
 
-                    If Cena <> RedW2.Item("Cena") Then
+                    If Dobro And Cena <> RedW2.Item("Cena") Then
                         Dodatak = RedW2.Item("Sifra").PadRight(15, " ") & NazivS.PadRight(40, " ") & Format(RedW2.Item("Cena"), "0.00").ToString.PadLeft(20, " ") & Format(Cena, "0.00").ToString.PadLeft(20, " ") & " CENA"
                         Call IzvestajOPromenama()
                         RedW2.Item("Cena") = Cena

@@ -59,7 +59,8 @@ Friend Module Jet
                         Function(m As Match) If(Tekst(m.Groups(2).Value).ToUpper() = "M/D/YYYY", "datetime(date(" & m.Groups(1).Value & "))", m.Value), ic)
     sql = Regex.Replace(sql, "\[;database=([^\]]+)\]\.", Function(m As Match) Baza(m.Groups(1).Value) & ".", ic)
     sql = Regex.Replace(sql, "(\w+)\s+IN\s+" & L, Function(m As Match) Baza(Tekst(m.Groups(2).Value)) & "." & m.Groups(1).Value, ic)
-    sql = Regex.Replace(sql, ";\s*(UNION)\b", " $1", ic)
+    ' Jet ends a statement at its semicolon: a UNION after one is refused, not joined.
+    If Regex.IsMatch(sql, ";\s*UNION\b", ic) Then Throw New OleDbException("Characters found after end of SQL statement.", 0)
     sql = Regex.Replace(sql, "\bWITH\s+COMP(RESSION)?\b", "COLLATE NOCASE", ic)
     Return Regex.Replace(sql, L, Function(m As Match) lit(CInt(m.Groups(1).Value)))
   End Function

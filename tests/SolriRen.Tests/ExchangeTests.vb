@@ -3,6 +3,7 @@
 <TestFixture>
 Public Class ExchangeTests
   Private Poruke As New List(Of String)
+  Private Kraj As Boolean
 
   <SetUp>
   Public Sub Baza()
@@ -21,7 +22,8 @@ Public Class ExchangeTests
   End Function
 
   ''' <summary>Opens the dialog of a RAZMENA button as the user does and clicks its Prenesi; the messages it
-  ''' gives are answered OK and their captions kept in Poruke; then Esc. Gives the dialog's Label1.</summary>
+  ''' gives are answered OK and their captions kept in Poruke (and the message of an error it ends on); then Esc.
+  ''' Gives the dialog's Label1; Kraj tells whether its Kraj button was usable again, with the cursor back.</summary>
   Private Function Prenesi(ByVal dugme As Func(Of frmRazmenaPodataka, Button)) As String
     Dim meni As New frmRazmenaPodataka
     meni.Show()
@@ -31,7 +33,11 @@ Public Class ExchangeTests
     Ui.Answer(Function(f)
                 dlg = f
                 f.BeginInvoke(New Action(Sub()
-                                           CType(f.Controls("cmdPrenesi"), Button).PerformClick()
+                                           Try
+                                             CType(f.Controls("cmdPrenesi"), Button).PerformClick()
+                                           Catch ex As Exception
+                                             Poruke.Add(ex.Message)
+                                           End Try
                                            gotovo = True
                                          End Sub))
                 Return True
@@ -45,6 +51,7 @@ Public Class ExchangeTests
                 End If
                 If Not gotovo Then Return False
                 rezultat = dlg.Controls("Label1").Text
+                Kraj = dlg.Controls("cmdKraj").Enabled AndAlso dlg.Cursor = Cursors.Default
                 Ui.KeyIn(dlg, Keys.Escape)
                 Return True
               End Function)
@@ -152,12 +159,14 @@ Public Class ExchangeTests
     Prenesi(Function(m) m.cmdDonesi)
     Assert.AreEqual({" GRESKA"}, Poruke)
     Assert.AreEqual(kasa, putD)
+    Assert.IsTrue(Kraj)
     Assert.AreEqual(0, Vrednost("SELECT Count(*) FROM KasaCenovnikUlaz"))
   End Sub
 
   <Test>
   Public Sub Donesi_TwiceADay_FromRetailWithoutCustomers_ZeroPriceAndTariffOutside1To2Refused_LabelsOfTheLastRunOnly()
     Notepad()
+    vTipKase = "HCPKasa"
     Artikal("B1", "Mleko", "l", 80)
     Artikal("D1", "Jaja", "kom", 12)
     Dim mal As String = Racunovodstvo(Par6,
@@ -168,6 +177,10 @@ Public Class ExchangeTests
     Assert.AreEqual("B1/80/1 D1/12/1 E1/120/2", Kljucevi("SELECT Sifra, Cena, Tarifa FROM KasaCenovnik ORDER BY Sifra"))
     ' No wholesale; the four refusals; D1's tariff asks for the register's articles to be deleted.
     Assert.AreEqual({"Obavestenje", "SolriRen", "SolriRen", "SolriRen", "SolriRen", "ZAKLJUCITE DAN PRE BRISANJA"}, Poruke)
+    ' The register gets the new article's price, not B1's refused one.
+    Dim kasi As String = File.ReadAllText("\EVRILIX\HCPART.xml")
+    StringAssert.Contains("PRC='12000'", kasi)
+    StringAssert.DoesNotContain("PRC='0'", kasi)
     Sql("UPDATE RobIRac IN '" & mal & "' SET MpCena = 130 WHERE SifArtikla = 'E1'")
     Assert.AreEqual("Promenjeno cena : 1", Prenesi(Function(m) m.cmdDonesi))
     Assert.AreEqual("E1/130", Kljucevi("SELECT Sifra, Cena FROM Nalepnice"))
