@@ -101,6 +101,11 @@ Public Class frmKasaPrenosUKnjigovodstvo
             Next
             oPisi.Close()
         Catch ex As Exception
+            ' The file is closed so that it is not left locked; a drive pulled out may refuse even that.
+            Try
+                oPisi.Close()
+            Catch
+            End Try
             Me.Cursor = Cursors.Default
             MsgBox("GRESKA : " & ex.Message, MsgBoxStyle.Critical, "NE IDE PRENOS")
             Exit Sub
