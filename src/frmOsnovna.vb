@@ -307,7 +307,7 @@ Public Class frmOsnovna
                         ' A percent outside -99..99 is reset to 0.00. Otherwise the price is
                         ' derived from it: list 200.00 at 10 % gives 180.00.
                         If Val(T4.Text) < -99 Or Val(T4.Text) > 99 Then T4.Text = Format(0, "0.00") : Exit Sub
-                        PopustIznos = vCena * (T4.Text / 100)
+                        PopustIznos = vCena * (Val(T4.Text) / 100)
                         CenaNova = Val(vCena) - PopustIznos
                         T3.Text = Format(CenaNova, "0.00")
                         Nazad(StojiNaTB) : Nazad(StojiNaTB)
@@ -394,7 +394,7 @@ Public Class frmOsnovna
                             If BrojRedova = 0 Then
                                 Ulaz = InputBox("Unesite sledeci broj fiskalnog isecka : ", "MORA BITI VECI OD POSTOJECEG")
                                 If Val(Ulaz) > BrojFiskalnogIsecka Then
-                                    BrojFiskalnogIsecka = Ulaz
+                                    BrojFiskalnogIsecka = Val(Ulaz)
                                     DodatakNalovu = "  Broj Fiskalnog isecka " & BrojFiskalnogIsecka
                                     Naslov()
                                 End If
