@@ -66,11 +66,14 @@ Public Class frmKasaPlacanje
                             T1.Text = RacunSuma
                         End If
                         sabira()
-                        ' Printing unlocks only when the payment covers the bill; a shortfall
-                        ' beeps and returns to the card box.
+                        ' Printing unlocks only when the payment covers the bill, and the three
+                        ' amounts are then locked as confirmed; a shortfall beeps and returns
+                        ' to the card box.
                         If Val(lblZaUplatu.Text) >= 0 Then
                             lblUplataKusur.Text = "Kusur"
                             T3.Enabled = False
+                            T1.Enabled = False
+                            T2.Enabled = False
                             cmdStampa.Enabled = True
                             cmdStampa.Focus()
                         Else
@@ -111,14 +114,14 @@ Public Class frmKasaPlacanje
             lblUplataKusur.Text = "Kusur"
         End If
 
-        Format(lblZaUplatu.Text, "#,##0.00")
+        lblZaUplatu.Text = Format(x, "#,##0.00")
     End Sub
 
     Private Sub cmdStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStampa.Click
         Gotovina = Val(T1.Text)
         Cek = Val(T2.Text)
         Kartica = Val(T3.Text)
-        Kusur = Val(lblZaUplatu.Text)
+        Kusur = CDbl(lblZaUplatu.Text)
         Stampa = True
 
         Me.Close()

@@ -220,6 +220,9 @@ Public Class SaleTests
     F.T1.Text = "100"
     Tipka(F.T1, Keys.Enter)
     Tipka(F.T2, Keys.F4)
+    ' An empty percent is no discount.
+    Tipka(F.T4, Keys.Enter)
+    Assert.AreEqual("50.00", F.T3.Text)
     F.T4.Text = "10"
     Tipka(F.T4, Keys.Enter)
     Assert.AreEqual("45.00", F.T3.Text)
@@ -317,7 +320,7 @@ Public Class SaleTests
   Public Sub Pay_PaymentScreenRefusesChequeOverTheBillAndShortPayment()
     Otvori()
     Kucaj("200")
-    Dim posleCeka, posleManje As Boolean
+    Dim posleCeka, posleManje, zakljucano As Boolean
     Odgovor(Of frmKasaPlacanje)(Sub(p)
                                   p.T2.Text = "150"
                                   Ui.KeyIn(p.T3, Keys.Enter)
@@ -325,11 +328,16 @@ Public Class SaleTests
                                   p.T1.Text = "100"
                                   Ui.KeyIn(p.T3, Keys.Enter)
                                   posleManje = p.cmdStampa.Enabled
+                                  ' Cash typed, then Tab to the card box and Enter: the confirmed amounts are locked.
+                                  p.T1.Text = "200"
+                                  Ui.KeyIn(p.T3, Keys.Enter)
+                                  zakljucano = p.cmdStampa.Enabled AndAlso Not p.T1.Enabled AndAlso Not p.T2.Enabled
                                   p.Close()
                                 End Sub)
     Tipka(F.T1, Keys.Escape)
     Assert.IsFalse(posleCeka, "a cheque over the bill is cleared")
     Assert.IsFalse(posleManje, "a short payment does not print")
+    Assert.IsTrue(zakljucano, "a covered payment prints with its amounts locked")
     Assert.AreEqual(0, Broj("SELECT COUNT(*) FROM KasaRacun"))
     Assert.AreEqual(1, Broj("SELECT COUNT(*) FROM KasaRacunRadni"))
   End Sub
