@@ -55,7 +55,7 @@ Public Class frmKasaPlacanje
                             T3.Text = ""
                             T1_Enter(T3, e)
                             Exit Sub
-                        ElseIf Val(T2.Text) + Val(T3.Text) > RacunSuma Then
+                        ElseIf Math.Round(Val(T2.Text) + Val(T3.Text), 2) > RacunSuma Then
                             T1.Text = ""
                             T2.Text = ""
                             T1_Enter(T3, e)

@@ -340,6 +340,22 @@ Public Class SaleTests
     Assert.IsTrue(zakljucano, "a covered payment prints with its amounts locked")
     Assert.AreEqual(0, Broj("SELECT COUNT(*) FROM KasaRacun"))
     Assert.AreEqual(1, Broj("SELECT COUNT(*) FROM KasaRacunRadni"))
+    ' A bill with cents paid exactly by cheque and card prints.
+    Ui.Click("Yes")
+    Tipka(F.T1, Keys.F5)
+    TestBaza.Sql("INSERT INTO KasaCenovnik (Sifra, Naziv, Jm, Tarifa, Konto, Grupa, Cena) VALUES ('300', 'SO :KOM', 'KOM', '1', '1320', 1, 3.3)")
+    Kucaj("300")
+    Dim tacno As Boolean
+    Odgovor(Of frmKasaPlacanje)(Sub(p)
+                                  p.T2.Text = "1.10"
+                                  p.T3.Text = "2.20"
+                                  Ui.KeyIn(p.T3, Keys.Enter)
+                                  tacno = p.cmdStampa.Enabled
+                                  p.Close()
+                                End Sub)
+    Tipka(F.T1, Keys.Escape)
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.IsTrue(tacno, "cheque 1.10 and card 2.20 pay a bill of 3.30")
   End Sub
 
   <Test>
