@@ -640,6 +640,10 @@ Public Class frmOsnovna
         DataGridView1.Columns.Item(4).DefaultCellStyle.Format = "#,##0.00"
         DataGridView1.Columns.Item(5).DefaultCellStyle.Format = "#,##0.00"
         DataGridView1.Columns.Item(6).DefaultCellStyle.Format = "#,##0.00"
+        ' BrisiStavku takes the picked grid row's index in myTable1, so a header click may not sort the grid.
+        For Each Kolona As DataGridViewColumn In DataGridView1.Columns
+            Kolona.SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
         TekuciRed = myTable2.Rows.Count - 1
         DataGridView1.ClearSelection()
         If TekuciRed > -1 Then

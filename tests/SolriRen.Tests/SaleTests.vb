@@ -256,6 +256,11 @@ Public Class SaleTests
     Assert.AreEqual("220.00", F.lblSvega.Text)
     Tipka(F.T1, Keys.F11)
     Assert.IsTrue(F.DataGridView1.Enabled)
+    ' Two clicks on the code's header leave the lines in their order, the order they are deleted by.
+    For i As Integer = 1 To 2
+      GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.DataGridView1, {New DataGridViewCellMouseEventArgs(1, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+    Next
+    Assert.AreEqual("100", F.DataGridView1.Rows(0).Cells(1).Value)
     ' No keeps the line.
     Ui.Click("No")
     Klik(F.DataGridView1, 0)
