@@ -220,6 +220,9 @@ Public Class SaleTests
     F.T1.Text = "100"
     Tipka(F.T1, Keys.Enter)
     Tipka(F.T2, Keys.F4)
+    ' An empty percent is no discount.
+    Tipka(F.T4, Keys.Enter)
+    Assert.AreEqual("50.00", F.T3.Text)
     F.T4.Text = "10"
     Tipka(F.T4, Keys.Enter)
     Assert.AreEqual("45.00", F.T3.Text)
@@ -253,6 +256,11 @@ Public Class SaleTests
     Assert.AreEqual("220.00", F.lblSvega.Text)
     Tipka(F.T1, Keys.F11)
     Assert.IsTrue(F.DataGridView1.Enabled)
+    ' Two clicks on the code's header leave the lines in their order, the order they are deleted by.
+    For i As Integer = 1 To 2
+      GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.DataGridView1, {New DataGridViewCellMouseEventArgs(1, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+    Next
+    Assert.AreEqual("100", F.DataGridView1.Rows(0).Cells(1).Value)
     ' No keeps the line.
     Ui.Click("No")
     Klik(F.DataGridView1, 0)
@@ -317,7 +325,7 @@ Public Class SaleTests
   Public Sub Pay_PaymentScreenRefusesChequeOverTheBillAndShortPayment()
     Otvori()
     Kucaj("200")
-    Dim posleCeka, posleManje As Boolean
+    Dim posleCeka, posleManje, zakljucano As Boolean
     Odgovor(Of frmKasaPlacanje)(Sub(p)
                                   p.T2.Text = "150"
                                   Ui.KeyIn(p.T3, Keys.Enter)
@@ -325,13 +333,34 @@ Public Class SaleTests
                                   p.T1.Text = "100"
                                   Ui.KeyIn(p.T3, Keys.Enter)
                                   posleManje = p.cmdStampa.Enabled
+                                  ' Cash typed, then Tab to the card box and Enter: the confirmed amounts are locked.
+                                  p.T1.Text = "200"
+                                  Ui.KeyIn(p.T3, Keys.Enter)
+                                  zakljucano = p.cmdStampa.Enabled AndAlso Not p.T1.Enabled AndAlso Not p.T2.Enabled
                                   p.Close()
                                 End Sub)
     Tipka(F.T1, Keys.Escape)
     Assert.IsFalse(posleCeka, "a cheque over the bill is cleared")
     Assert.IsFalse(posleManje, "a short payment does not print")
+    Assert.IsTrue(zakljucano, "a covered payment prints with its amounts locked")
     Assert.AreEqual(0, Broj("SELECT COUNT(*) FROM KasaRacun"))
     Assert.AreEqual(1, Broj("SELECT COUNT(*) FROM KasaRacunRadni"))
+    ' A bill with cents paid exactly by cheque and card prints.
+    Ui.Click("Yes")
+    Tipka(F.T1, Keys.F5)
+    TestBaza.Sql("INSERT INTO KasaCenovnik (Sifra, Naziv, Jm, Tarifa, Konto, Grupa, Cena) VALUES ('300', 'SO :KOM', 'KOM', '1', '1320', 1, 3.3)")
+    Kucaj("300")
+    Dim tacno As Boolean
+    Odgovor(Of frmKasaPlacanje)(Sub(p)
+                                  p.T2.Text = "1.10"
+                                  p.T3.Text = "2.20"
+                                  Ui.KeyIn(p.T3, Keys.Enter)
+                                  tacno = p.cmdStampa.Enabled
+                                  p.Close()
+                                End Sub)
+    Tipka(F.T1, Keys.Escape)
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.IsTrue(tacno, "cheque 1.10 and card 2.20 pay a bill of 3.30")
   End Sub
 
   <Test>
