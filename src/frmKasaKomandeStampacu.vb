@@ -10,6 +10,10 @@ Public Class frmKasaKomandeStampacu
     Private Sub cmdBrisiArtikle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrisiArtikle.Click
 
         DrugiFileKreiran = True
+        ' Each command waits its own full time for its own reply.
+        progress = 0
+        Potvrda = False
+        SveOk = False
         Timer1.Start()
         ' The watchers start before the command file is written, so a reply that arrives quickly
         ' is still caught.
@@ -91,7 +95,7 @@ Public Class frmKasaKomandeStampacu
                 System.Threading.Thread.Sleep(500)
                 System.IO.File.Delete(vPutIz & "\CMD_001.OK")
                 System.IO.File.Delete(vPutIz & "\COMM.ERR")
-                SveOk = True
+                SveOk = False
                 Greska()
             End If
         End If

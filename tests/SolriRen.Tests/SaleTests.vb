@@ -520,8 +520,34 @@ Public Class SaleTests
                 Return True
               End Function)
     Pazi(AddressOf m.cmdKomande.PerformClick)
-    m.Close()
     Assert.AreEqual(0, Ui.Pending())
     Assert.IsTrue(File.Exists(vPutArhiva & "\ik.sys"))
+    ' No link, in one window: the command waits its whole time (shortened here) and says so; sent again,
+    ' it waits again, and the link's communication error is no success.
+    ZaustaviLink()
+    vTipKase = "FP550"
+    Dim komande As frmKasaKomandeStampacu = Nothing
+    Odgovor(Of frmKasaKomandeStampacu)(Sub(k)
+                                         komande = k
+                                         k.Timer1.Interval = 50
+                                         k.cmdBrisiArtikle.PerformClick()
+                                       End Sub)
+    Ui.Answer(Function(f) Ui.ClickIn(Ui.Top(), "OK"))
+    Ui.Answer(Function(f)
+                If Ui.Top() IsNot komande Then Return False
+                komande.cmdBrisiArtikle.PerformClick()
+                File.WriteAllText(vPutIz & "\COMM.ERR", "")
+                Return True
+              End Function)
+    Ui.Answer(Function(f) Ui.ClickIn(Ui.Top(), "OK"))
+    Ui.Answer(Function(f)
+                If Ui.Top() IsNot komande Then Return False
+                komande.Close()
+                Return True
+              End Function)
+    Pazi(AddressOf m.cmdKomande.PerformClick)
+    m.Close()
+    Assert.AreEqual(0, Ui.Pending())
+    Assert.IsFalse(SveOk)
   End Sub
 End Class
