@@ -21,7 +21,7 @@ Public Class frmKasaMeni
     Private Declare Function LoadKeyboardLayout Lib "user32" Alias _
                             "LoadKeyboardLayoutA" ( _
                             ByVal pwszKLID As String, _
-                            ByVal flags As Long) As Long
+                            ByVal flags As Integer) As IntPtr
 
     Private LCID As Integer
     Private sForm As String
@@ -51,8 +51,8 @@ Public Class frmKasaMeni
         Godina = DateAndTime.Now.Year
         KojuBazu()
         ' Closing here skips Parametri, which would otherwise read settings from the freshly
-        ' emptied copy.
-        If NovaG Then
+        ' emptied copy, or from no database at all when none was opened.
+        If NovaG Or Not IO.File.Exists(putD) Then
             Me.Close()
             Exit Sub
         End If
@@ -103,7 +103,7 @@ Public Class frmKasaMeni
             OtvoriBazu()
         Else
             ' No is the default button, and answering No returns without creating a database.
-            x = MsgBox("ZA GODINU " & Godina & " NIJE OTVORENA BAZA, DA LI ZELITE DA JE OTVORITE ?", vbCritical + vbYesNo + vbDefaultButton2 + vbQuestion, "NOVA GODINA") = vbNo
+            x = MsgBox("ZA GODINU " & Godina & " NIJE OTVORENA BAZA, DA LI ZELITE DA JE OTVORITE ?", vbYesNo + vbDefaultButton2 + vbQuestion, "NOVA GODINA") = vbNo
             If x Then Exit Sub
 
             NovaGodina()
@@ -168,7 +168,7 @@ Public Class frmKasaMeni
         ' Without a row the wholesale options default to 0.
         If BrojRedovaWc = 0 Then
             vKasaVeleprodaja = 0
-            vKasaVeleprodaja = 0
+            vSifraMagVele = 0
             vPrenosSamoInternihRacuna = 0
 
         Else
@@ -260,18 +260,28 @@ Public Class frmKasaMeni
             Case Keys.F8
 
                 ' F8 reads the year from the cashier code field. Years below 2012 are refused.
+                Dim staraGodina As Integer = Godina
                 Godina = Val(T1.Text)
                 If Godina < 2012 Then
                     MsgBox("Nije dobra godina" & Godina)
+                    Godina = staraGodina
                     Exit Sub
                 End If
 
 
                 ' The open database must be closed before KojuBazu opens the one for the chosen
                 ' year.
+                Dim stariPut As String = putD
                 cnADONet1.Close()
 
                 KojuBazu()
+                ' Without the chosen year's database the one open before is opened again.
+                If Not IO.File.Exists(putD) Then
+                    Godina = staraGodina
+                    putD = stariPut
+                    OtvoriBazu()
+                    Exit Sub
+                End If
                 Parametri()
 
                 MsgBox("OTVORENA JE Godina" & Godina)

@@ -81,6 +81,15 @@ Public Class StartTests
     Ui.Key(Meni.T1, Keys.F8)
     Assert.AreEqual(0, Ui.Pending(), "message")
     Assert.AreEqual("\EVRILIX\KASA" & Now.Year & ".MDB", putD)
+    Assert.AreEqual(Now.Year, Godina)
+    ' A year with no database, not made: this year's stays open.
+    Meni.T1.Text = "2014"
+    Ui.Click("No")
+    Ui.Key(Meni.T1, Keys.F8)
+    Assert.AreEqual(0, Ui.Pending(), "message")
+    Assert.AreEqual("\EVRILIX\KASA" & Now.Year & ".MDB", putD)
+    Assert.AreEqual(Now.Year, Godina)
+    Assert.AreEqual("GP550", Vrednost("SELECT TipKase FROM KasaParametri"))
 
     Meni.T1.Text = "2015"
     Ui.Click("OK")
@@ -104,6 +113,14 @@ Public Class StartTests
     Sql("INSERT INTO Nalepnice (Sifra, Naziv) VALUES ('A1', 'Artikal')")
     cnADONet1.Close()
     File.Move(ova, prosla)
+
+    ' No: no database is made and the window closes.
+    Ui.Click("No")
+    Otvori()
+    Assert.AreEqual(0, Ui.Pending(), "message")
+    Assert.IsTrue(Meni.IsDisposed)
+    Assert.IsFalse(File.Exists(ova))
+    Assert.AreEqual("dd.MM.yyyy", Sacuvan())
 
     Ui.Click("Yes")
     Ui.Click("OK")
