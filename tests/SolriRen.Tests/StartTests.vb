@@ -29,6 +29,14 @@ Public Class StartTests
     Application.DoEvents()
   End Sub
 
+  ''' <summary>F8 with this year typed in the cashier field; its message is answered with dugme.</summary>
+  Private Sub F8(ByVal godina As String, ByVal dugme As String)
+    Meni.T1.Text = godina
+    Ui.Click(dugme)
+    Ui.Key(Meni.T1, Keys.F8)
+    Assert.AreEqual(0, Ui.Pending(), "message")
+  End Sub
+
   Private Function Sacuvan() As String
     Return File.ReadAllText(Format).Trim()
   End Function
@@ -76,25 +84,16 @@ Public Class StartTests
     Otvori()
     Assert.AreEqual("GP550", vTipKase)
 
-    Meni.T1.Text = "2011"
-    Ui.Click("OK")
-    Ui.Key(Meni.T1, Keys.F8)
-    Assert.AreEqual(0, Ui.Pending(), "message")
+    F8("2011", "OK")
     Assert.AreEqual("\EVRILIX\KASA" & Now.Year & ".MDB", putD)
     Assert.AreEqual(Now.Year, Godina)
     ' A year with no database, not made: this year's stays open.
-    Meni.T1.Text = "2014"
-    Ui.Click("No")
-    Ui.Key(Meni.T1, Keys.F8)
-    Assert.AreEqual(0, Ui.Pending(), "message")
+    F8("2014", "No")
     Assert.AreEqual("\EVRILIX\KASA" & Now.Year & ".MDB", putD)
     Assert.AreEqual(Now.Year, Godina)
     Assert.AreEqual("GP550", Vrednost("SELECT TipKase FROM KasaParametri"))
 
-    Meni.T1.Text = "2015"
-    Ui.Click("OK")
-    Ui.Key(Meni.T1, Keys.F8)
-    Assert.AreEqual(0, Ui.Pending(), "message")
+    F8("2015", "OK")
     Assert.AreEqual("\EVRILIX\KASA2015.MDB", putD)
     Assert.AreEqual("FP550", vTipKase)
     Assert.AreEqual("FP550", Vrednost("SELECT TipKase FROM KasaParametri"))
@@ -222,9 +221,7 @@ Public Class StartTests
 
     ' Last year's database: the cash screen refuses it.
     File.Copy("/EVRILIX/KASA" & Now.Year & ".MDB", "/EVRILIX/KASA2015.MDB")
-    Meni.T1.Text = "2015"
-    Ui.Click("OK")
-    Ui.Key(Meni.T1, Keys.F8)
+    F8("2015", "OK")
     Odgovor("OK")
     Kasa()
   End Sub
