@@ -378,7 +378,7 @@ Public Class frmFaktura
         strSQL = "SELECT MAX(BrojFakture) AS [NajFak] FROM KasaRacun"
         CitajTabelu(tblMajveciFakt, _
             strSQL, " ")
-        Dim Red2 As DataRow = Mobule1.RedW
+        Dim Red2 As DataRow = Module1.RedW
         If Red2("NajFak") = 0 Then
             NajFak = (vlngSIFRA_RAC * 10000) + 1
         Else : NajFak = Red2("NajFak") + 1

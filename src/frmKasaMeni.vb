@@ -32,7 +32,7 @@ Public Class frmKasaMeni
 
 
     Private Sub frmKasaMenii_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        Mobule1.NazivForme = Me
+        Module1.NazivForme = Me
         If PrviPut Then
             T1.Text = ""
             T2.Text = ""

@@ -1,4 +1,4 @@
-' The register database through Mobule1's own subs: Jet's SQL and types as the program's statements use them.
+' The register database through Module1's own subs: Jet's SQL and types as the program's statements use them.
 <TestFixture>
 Public Class JetTests
 

@@ -1,4 +1,4 @@
-' Rules of Mobule1 that the sale and the price list rest on, with no database.
+' Rules of Module1 that the sale and the price list rest on, with no database.
 <TestFixture>
 Public Class ModuleRulesTests
 

@@ -14,7 +14,7 @@ Imports Microsoft.VisualBasic.FileIO
 Imports Microsoft.VisualBasic.FileIO.FileSystem
 
 
-Module Mobule1
+Module Module1
 
 
   Public myAdapter, myAdapter1, myAdapter2, myAdapterC, myAdapterM, myAdapterK, myAdapterL, myAdapterS, myAdapterSS As OleDbDataAdapter
