@@ -464,7 +464,7 @@ Public Class frmKasaCenovnik
         If vbooZapisPostoji = True Then
             Odg = CShort(MsgBox("Da li ste sigurni ?", CType((MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2), MsgBoxStyle), "Brisanje cene"))
             ' 7 is the No result of MsgBox.
-            If Odg = 7 Then ' Otkazi
+            If Odg = MsgBoxResult.No Then ' Otkazi
                 Exit Sub
             End If
             If vTipKase = "HCPKasa" Then
