@@ -395,7 +395,7 @@ Public Class frmKasaCenovnik
             ' Only a new row gets Sifra and Naziv. An existing row keeps both, which matches the
             ' locks on the name and unit.
             Red1 = myTable1.NewRow
-            Red1("Sifra") = T1.Text.ToString()
+            Red1("Sifra") = T1.Text
             Red1("Naziv") = ProveraNaziva(T2.Text, T3.Text)
         End If
         Try
