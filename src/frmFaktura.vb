@@ -418,7 +418,7 @@ Public Class frmFaktura
         Dim myParameterValues As New CrystalDecisions.Shared.ParameterValues
         Dim myParameterDiscreteValue As New CrystalDecisions.Shared.ParameterDiscreteValue()
         ' The note in T6 goes to the report as parameter "Proba".
-        myParameterDiscreteValue.Value = T6.Text.ToString
+        myParameterDiscreteValue.Value = T6.Text
         myParameterValues.Add(myParameterDiscreteValue)
         report1.SetParameterValue("Proba", myParameterValues)
         report1.DataSourceConnections(0).SetConnection(putD, putD, False)
