@@ -18,9 +18,8 @@ Partial Public Class frmGridDok
 	''' VRATI and BRISI are not in the list.
 	''' </summary>
 	Private Sub frmGridDok_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown, cmdKraj.KeyDown, cmdStampa.KeyDown, cmdOtvori.KeyDown, DataGridView1.KeyDown, cmdSpecifikacija.KeyDown
-		Dim KeyCode As System.Windows.Forms.Keys = e.KeyCode
 		
-		Select Case KeyCode
+		Select Case e.KeyCode
 			Case System.Windows.Forms.Keys.Escape
 				Me.Close()
 		End Select
