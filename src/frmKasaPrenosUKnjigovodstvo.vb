@@ -39,7 +39,7 @@ Public Class frmKasaPrenosUKnjigovodstvo
     End Sub
 
     Private Sub Cmd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles T1.KeyDown
-        If e.KeyCode = 13 Then cmdPrenesi.Focus()
+        If e.KeyCode = Keys.Enter Then cmdPrenesi.Focus()
     End Sub
 
     Private Sub cmdPrenesi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrenesi.Click
