@@ -7,11 +7,11 @@ Public Class frmKasaPoredjenjeCena
         Dim rs As DataTable
         rs = New DataTable
 
-        Dim putDDbKasa As String = Par6 & "\EVRILIX" & Godina & ".mdb"
+        Dim putDoMaloprodaje As String = Par6 & "\EVRILIX" & Godina & ".mdb"
         ' Joins on Konto and item code, so an item appears once per matching stock row; only rows
         ' of the current firm and warehouse whose two prices differ are listed.
         strSQL = "SELECT ytd.Sifra, ytd.Naziv, ytd.Cena as CenaKasa, dr.Cena as CenaKnjige " & _
-                 "FROM [;database=" & putDDbKasa & "].RobStanje AS dr INNER JOIN (SELECT * FROM [;database=" & putD & "].KasaCenovnik)  AS ytd ON (dr.Konto = ytd.Konto) AND " & _
+                 "FROM [;database=" & putDoMaloprodaje & "].RobStanje AS dr INNER JOIN (SELECT * FROM [;database=" & putD & "].KasaCenovnik)  AS ytd ON (dr.Konto = ytd.Konto) AND " & _
                  "(dr.SifArtikla = ytd.Sifra)  WHERE dr.Firma=" & vlngSIFRA_FIRME & " AND dr.Magacin=" & vlngSIFRA_RAC & " AND dr.Cena <> ytd.Cena"
 
         Call CitajTabelu(rs, strSQL, " ")
