@@ -1095,7 +1095,7 @@ Prodji:
               cnADONet1.Close()
               cnADONet1.Open()
             End If
-            MsgBox("RED TRENUTNO ZAKLJUCAN, VEROVATNO BAZA SPORA, DAJTE ENTER" & Chr(13) & myException.Message, 0 + 0, "OBAVESTENJE")
+            MsgBox("RED TRENUTNO ZAKLJUCAN, VEROVATNO BAZA SPORA, DAJTE ENTER" & Chr(13) & myException.Message, MsgBoxStyle.OkOnly, "OBAVESTENJE")
             Greska = False
             Gre = 9 ' ovo je greska i zato ga iskljucujemo
           Case Else
@@ -1500,7 +1500,7 @@ Prodji:
       Rename(Nova, Stara)
 
     Catch ex As Exception
-      MsgBox("Probacu u drugom koraku da rekontstuisem " & ex.Message, 0 + 0, "Jet OLEDB.4.O")
+      MsgBox("Probacu u drugom koraku da rekontstuisem " & ex.Message, MsgBoxStyle.OkOnly, "Jet OLEDB.4.O")
       DrugiPokusajPopravke(Stara, Nova)
     End Try
   End Sub
@@ -1517,7 +1517,7 @@ Prodji:
       Rename(Nova, Stara)
     Catch ex As Exception
 
-      MsgBox("Probacu u trecem koraku da rekontstuisem " & ex.Message, 0 + 0, "GRESKA !")
+      MsgBox("Probacu u trecem koraku da rekontstuisem " & ex.Message, MsgBoxStyle.OkOnly, "GRESKA !")
       TreciPokusajPopravke(Stara, Nova)
     End Try
   End Sub
@@ -1534,7 +1534,7 @@ Prodji:
       Kill(Stara)
       Rename(Nova, Stara)
     Catch ex3 As Exception
-      MsgBox("NIJE USPELA POPRAVKA " & ex3.Message, 0 + 0, "Jet OLEDB.4.O")
+      MsgBox("NIJE USPELA POPRAVKA " & ex3.Message, MsgBoxStyle.OkOnly, "Jet OLEDB.4.O")
     End Try
   End Sub
   '-------------------------------------------------------------------------------------------------------------------------------------------------------------------------

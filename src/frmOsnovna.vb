@@ -212,7 +212,7 @@ Public Class frmOsnovna
                         ' Entry stops once BrojRedova exceeds Par2 - 2. UpisiZapis already warns
                         ' from Par2 - 5 on.
                         If BrojRedova > Par2 - 2 Then
-                            MsgBox("UNELI STE MAKSIMALAN BROJ STAVKI, STAMPAJTE RACUN", 0, "UPOZORENJE")
+                            MsgBox("UNELI STE MAKSIMALAN BROJ STAVKI, STAMPAJTE RACUN", MsgBoxStyle.OkOnly, "UPOZORENJE")
                             T1.Focus()
                             Exit Sub
                         End If
@@ -258,7 +258,7 @@ Public Class frmOsnovna
                             ProveriDuple()
                         End If '57584
                         If DupliSaRazlicitomCenom = True Then
-                            MsgBox("Ovaj artikal vec postoji sa drugom cenom", 0, "NIJE DOZVOLJENO!!!")
+                            MsgBox("Ovaj artikal vec postoji sa drugom cenom", MsgBoxStyle.OkOnly, "NIJE DOZVOLJENO!!!")
                             T4.Text = ""
                             Nazad(StojiNaTB)
                             Exit Sub
@@ -332,7 +332,7 @@ Public Class frmOsnovna
                                 IndikatorCekanja1()
                                 frmCeka.ShowDialog()
                                 If Potvrda = False Then
-                                    MsgBox("NESTO NE VALJA, PREKIDAM RAD", 0, " POTRABNA SPOLJNA INTERVENCIJA")
+                                    MsgBox("NESTO NE VALJA, PREKIDAM RAD", MsgBoxStyle.OkOnly, " POTRABNA SPOLJNA INTERVENCIJA")
                                     Me.Close()
                                     Exit Sub
                                 Else
@@ -484,7 +484,7 @@ Public Class frmOsnovna
         gSQLP = "SELECT * FROM KasaParametri  WHERE RedniBroj =1"
         CitajTabelu2(myTableP, gSQLP, " ")
         If BrojRedovaW2 = 0 Then
-            MsgBox("ZADAJTE PARAMETRE ZA KASU", 0, "POSAO ZA ADMINISTRATORA")
+            MsgBox("ZADAJTE PARAMETRE ZA KASU", MsgBoxStyle.OkOnly, "POSAO ZA ADMINISTRATORA")
             Me.Close()
             Exit Sub
         End If
@@ -532,13 +532,13 @@ Public Class frmOsnovna
                         End If
                     Else
                         If BrojFiskalnogUKasaRacunRadniKodGreske = 0 Then
-                            MsgBox("Nije zavrsen prethoni racun, ZAPISITE KOJI I DAJTE OK ", 0, "ZBOG RANIJE GRESKE ")
+                            MsgBox("Nije zavrsen prethoni racun, ZAPISITE KOJI I DAJTE OK ", MsgBoxStyle.OkOnly, "ZBOG RANIJE GRESKE ")
                             BrisiNezavrsenRacun()
                         Else
                             If NadjiBrojFiskalnog() = BrojFiskalnogUKasaRacunRadniKodGreske Then
                                 PrenesiIIzbrisi()
                             Else
-                                MsgBox("NE VALJA PRETHODNI RACUN, ZAPISITE KOJI I DAJTE OK ", 0, "ZBOG RANIJE GRESKE ")
+                                MsgBox("NE VALJA PRETHODNI RACUN, ZAPISITE KOJI I DAJTE OK ", MsgBoxStyle.OkOnly, "ZBOG RANIJE GRESKE ")
                                 BrisiNezavrsenRacun()
                                 ' Set after the nested InicirajRacun has reset it. The
                                 ' InicirajRacun that called this method therefore still sees it
@@ -717,7 +717,7 @@ Public Class frmOsnovna
         ' and delete must adjust it.
         Svega = Svega + Iznos
         lblPomoc.Text = Pomoc3 & Pomoc2 & Pomoc4
-        If BrojRedova > Par2 - 5 Then MsgBox("UNELI STE DOVOLJNO STAVKI, ZAVRSAVAJE RACUN", 0, "PAZITE BLIZU JE KRAJ RACUNA")
+        If BrojRedova > Par2 - 5 Then MsgBox("UNELI STE DOVOLJNO STAVKI, ZAVRSAVAJE RACUN", MsgBoxStyle.OkOnly, "PAZITE BLIZU JE KRAJ RACUNA")
         NalogGrid()
 
     End Sub
