@@ -385,7 +385,7 @@ Public Class frmKasaMeni
 
         ' The old short date format is written back only if it differs from the one set at start.
         If StariFormatDatuma <> sNewFormat Then
-            SetLocaleInfo(LCID, &H1F, StariFormatDatuma)
+            SetLocaleInfo(LCID, LOCALE_SSHORTDATE, StariFormatDatuma)
         End If
 
         cnADONet1.Close()
@@ -471,13 +471,12 @@ Public Class frmKasaMeni
 
 
         LCID = GetSystemDefaultLCID()
-        ' 31 and &H1F are both LOCALE_SSHORTDATE, the short date format setting.
-        sForm = GetUserLocaleInfo(LCID, 31)
+        sForm = GetUserLocaleInfo(LCID, LOCALE_SSHORTDATE)
 
         If StariFormatDatuma <> sNewFormat Then
             ' SetLocaleInfo changes the user's short date format for the whole system, not just
             ' this program. FormClosed restores it.
-            SetLocaleInfo(LCID, &H1F, sNewFormat)
+            SetLocaleInfo(LCID, LOCALE_SSHORTDATE, sNewFormat)
         End If
 
     End Sub
