@@ -469,8 +469,7 @@ Module Mobule1
         sr.Close()
         ' The number is everything after the first comma. With no comma InStr gives 0 and the
         ' whole content is used. Converting to Integer throws if that text is not numeric.
-        Dim p As Integer = InStr(SadrazajKomande, ",")
-        BrojFiskalnogIsecka = Mid(SadrazajKomande, p + 1, Len(SadrazajKomande))
+        BrojFiskalnogIsecka = Mid(SadrazajKomande, InStr(SadrazajKomande, ",") + 1, Len(SadrazajKomande))
       Else
         BrojFiskalnogIsecka = 0
       End If

@@ -462,9 +462,7 @@ Public Class frmKasaMeni
         End If
 
         ' 00000409 is the US English keyboard layout, and KLF_ACTIVATE makes it active at once.
-        Dim KeyStr As String = "00000409"
-
-        LoadKeyboardLayout(KeyStr, KLF_ACTIVATE)
+        LoadKeyboardLayout("00000409", KLF_ACTIVATE)
 
 
         sNewFormat = "M/d/yyyy"
