@@ -853,7 +853,7 @@ Prodji:
   Public Sub MagCit(ByVal firma As Integer)
 
     Dim MT_Mag As New DataTable
-    strSQL = "SELECT * FROM MatRac WHERE Firma  = " & CLng(Val(firma)) & " And Sifra =" & CLng(strSifra_cit) & ""
+    strSQL = "SELECT * FROM MatRac WHERE Firma  = " & firma & " And Sifra =" & CLng(strSifra_cit) & ""
 
     CitajTabelu(MT_Mag, strSQL, " ")
 
