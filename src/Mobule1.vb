@@ -1522,14 +1522,14 @@ Prodji:
   End Sub
   '-------------------------------------------------------------------------------------------------------------------------------------------
   Public Sub TreciPokusajPopravke(ByVal Stara As String, ByVal Nova As String)
-    Dim oRpt As Object
+    Dim dbe As Object
     Dim uString As String
 
     Try
 
-      oRpt = CreateObject("JRO.JetEngine")
-      uString = oRpt.ToString
-      oRpt.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Stara & ";Jet OLEDB:Engine Type=5", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Nova & ";Jet OLEDB:Engine Type=5")
+      dbe = CreateObject("JRO.JetEngine")
+      uString = dbe.ToString
+      dbe.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Stara & ";Jet OLEDB:Engine Type=5", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Nova & ";Jet OLEDB:Engine Type=5")
       Kill(Stara)
       Rename(Nova, Stara)
     Catch ex3 As Exception
