@@ -469,8 +469,7 @@ Module Module1
         sr.Close()
         ' The number is everything after the first comma. With no comma InStr gives 0 and the
         ' whole content is used. Converting to Integer throws if that text is not numeric.
-        Dim p As Integer = InStr(SadrazajKomande, ",")
-        BrojFiskalnogIsecka = Mid(SadrazajKomande, p + 1, Len(SadrazajKomande))
+        BrojFiskalnogIsecka = Mid(SadrazajKomande, InStr(SadrazajKomande, ",") + 1, Len(SadrazajKomande))
       Else
         BrojFiskalnogIsecka = 0
       End If
@@ -854,7 +853,7 @@ Prodji:
   Public Sub MagCit(ByVal firma As Integer)
 
     Dim MT_Mag As New DataTable
-    strSQL = "SELECT * FROM MatRac WHERE Firma  = " & CLng(Val(firma)) & " And Sifra =" & CLng(strSifra_cit) & ""
+    strSQL = "SELECT * FROM MatRac WHERE Firma  = " & firma & " And Sifra =" & CLng(strSifra_cit) & ""
 
     CitajTabelu(MT_Mag, strSQL, " ")
 
@@ -1095,7 +1094,7 @@ Prodji:
               cnADONet1.Close()
               cnADONet1.Open()
             End If
-            MsgBox("RED TRENUTNO ZAKLJUCAN, VEROVATNO BAZA SPORA, DAJTE ENTER" & Chr(13) & myException.Message, 0 + 0, "OBAVESTENJE")
+            MsgBox("RED TRENUTNO ZAKLJUCAN, VEROVATNO BAZA SPORA, DAJTE ENTER" & Chr(13) & myException.Message, MsgBoxStyle.OkOnly, "OBAVESTENJE")
             Greska = False
             Gre = 9 ' ovo je greska i zato ga iskljucujemo
           Case Else
@@ -1500,7 +1499,7 @@ Prodji:
       Rename(Nova, Stara)
 
     Catch ex As Exception
-      MsgBox("Probacu u drugom koraku da rekontstuisem " & ex.Message, 0 + 0, "Jet OLEDB.4.O")
+      MsgBox("Probacu u drugom koraku da rekontstuisem " & ex.Message, MsgBoxStyle.OkOnly, "Jet OLEDB.4.O")
       DrugiPokusajPopravke(Stara, Nova)
     End Try
   End Sub
@@ -1517,24 +1516,24 @@ Prodji:
       Rename(Nova, Stara)
     Catch ex As Exception
 
-      MsgBox("Probacu u trecem koraku da rekontstuisem " & ex.Message, 0 + 0, "GRESKA !")
+      MsgBox("Probacu u trecem koraku da rekontstuisem " & ex.Message, MsgBoxStyle.OkOnly, "GRESKA !")
       TreciPokusajPopravke(Stara, Nova)
     End Try
   End Sub
   '-------------------------------------------------------------------------------------------------------------------------------------------
   Public Sub TreciPokusajPopravke(ByVal Stara As String, ByVal Nova As String)
-    Dim oRpt As Object
+    Dim dbe As Object
     Dim uString As String
 
     Try
 
-      oRpt = CreateObject("JRO.JetEngine")
-      uString = oRpt.ToString
-      oRpt.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Stara & ";Jet OLEDB:Engine Type=5", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Nova & ";Jet OLEDB:Engine Type=5")
+      dbe = CreateObject("JRO.JetEngine")
+      uString = dbe.ToString
+      dbe.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Stara & ";Jet OLEDB:Engine Type=5", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Nova & ";Jet OLEDB:Engine Type=5")
       Kill(Stara)
       Rename(Nova, Stara)
     Catch ex3 As Exception
-      MsgBox("NIJE USPELA POPRAVKA " & ex3.Message, 0 + 0, "Jet OLEDB.4.O")
+      MsgBox("NIJE USPELA POPRAVKA " & ex3.Message, MsgBoxStyle.OkOnly, "Jet OLEDB.4.O")
     End Try
   End Sub
   '-------------------------------------------------------------------------------------------------------------------------------------------------------------------------

@@ -385,7 +385,7 @@ Public Class frmKasaMeni
 
         ' The old short date format is written back only if it differs from the one set at start.
         If StariFormatDatuma <> sNewFormat Then
-            SetLocaleInfo(LCID, &H1F, StariFormatDatuma)
+            SetLocaleInfo(LCID, LOCALE_SSHORTDATE, StariFormatDatuma)
         End If
 
         cnADONet1.Close()
@@ -462,22 +462,19 @@ Public Class frmKasaMeni
         End If
 
         ' 00000409 is the US English keyboard layout, and KLF_ACTIVATE makes it active at once.
-        Dim KeyStr As String = "00000409"
-
-        LoadKeyboardLayout(KeyStr, KLF_ACTIVATE)
+        LoadKeyboardLayout("00000409", KLF_ACTIVATE)
 
 
         sNewFormat = "M/d/yyyy"
 
 
         LCID = GetSystemDefaultLCID()
-        ' 31 and &H1F are both LOCALE_SSHORTDATE, the short date format setting.
-        sForm = GetUserLocaleInfo(LCID, 31)
+        sForm = GetUserLocaleInfo(LCID, LOCALE_SSHORTDATE)
 
         If StariFormatDatuma <> sNewFormat Then
             ' SetLocaleInfo changes the user's short date format for the whole system, not just
             ' this program. FormClosed restores it.
-            SetLocaleInfo(LCID, &H1F, sNewFormat)
+            SetLocaleInfo(LCID, LOCALE_SSHORTDATE, sNewFormat)
         End If
 
     End Sub
