@@ -463,7 +463,6 @@ Public Class frmKasaCenovnik
 
         If vbooZapisPostoji = True Then
             Odg = CShort(MsgBox("Da li ste sigurni ?", CType((MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2), MsgBoxStyle), "Brisanje cene"))
-            ' 7 is the No result of MsgBox.
             If Odg = MsgBoxResult.No Then ' Otkazi
                 Exit Sub
             End If
