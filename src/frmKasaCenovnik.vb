@@ -34,7 +34,7 @@ Public Class frmKasaCenovnik
         If vKasaVeleprodaja <> 1 Then Label21.Visible = False
     End Sub
     Private Sub T1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles T1.KeyDown, T2.KeyDown, T3.KeyDown, _
-    T4.KeyDown, T5.KeyDown, T6.KeyDown, T7.KeyDown, T8.KeyDown, T9.KeyDown, T10.KeyDown, T11.KeyDown, T12.KeyDown, T13.KeyDown, T14.KeyDown, T15.KeyDown, T16.KeyDown, T17.KeyDown, T18.KeyDown, T18.KeyDown, T19.KeyDown, T20.KeyDown, T21.KeyDown, T22.KeyDown
+    T4.KeyDown, T5.KeyDown, T6.KeyDown, T7.KeyDown, T8.KeyDown, T9.KeyDown, T10.KeyDown, T11.KeyDown, T12.KeyDown, T13.KeyDown, T14.KeyDown, T15.KeyDown, T16.KeyDown, T17.KeyDown, T18.KeyDown, T19.KeyDown, T20.KeyDown, T21.KeyDown, T22.KeyDown
         ' KeyDown sets StojiNaTB and ImePolja. The KeyPress filter runs after KeyDown and relies
         ' on ImePolja to decide which characters to allow.
         StojiNaTB = CType(sender, TextBox)
@@ -482,7 +482,7 @@ Public Class frmKasaCenovnik
     End Sub
     Private Sub T1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles T4.KeyPress, T6.KeyPress, _
     T8.KeyPress, T9.KeyPress, T10.KeyPress, T11.KeyPress, T12.KeyPress, _
-    T13.KeyPress, T14.KeyPress, T15.KeyPress, T16.KeyPress, T17.KeyPress, T18.KeyPress, T18.KeyPress, T19.KeyPress, _
+    T13.KeyPress, T14.KeyPress, T15.KeyPress, T16.KeyPress, T17.KeyPress, T18.KeyPress, T19.KeyPress, _
     T20.KeyPress, T21.KeyPress, T22.KeyPress
         ' Backspace always passes. "[" is dropped in every field.
         If e.KeyChar = vbBack Then Exit Sub
@@ -526,7 +526,7 @@ Public Class frmKasaCenovnik
     End Sub
     Private Sub T1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.Enter, T2.Enter, T3.Enter, _
 T4.Enter, T5.Enter, T6.Enter, T7.Enter, T8.Enter, T9.Enter, T10.Enter, T11.Enter, T12.Enter, T13.Enter, T14.Enter, T15.Enter, _
-T16.Enter, T17.Enter, T18.Enter, T18.Enter, T19.Enter, T20.Enter, T21.Enter, T22.Enter
+T16.Enter, T17.Enter, T18.Enter, T19.Enter, T20.Enter, T21.Enter, T22.Enter
         StojiNaTB = CType(sender, TextBox)
         ' All existing text is selected on entry so that typing replaces it.
         StojiNaTB.Select(0, Len(StojiNaTB.Text))
@@ -536,7 +536,7 @@ T16.Enter, T17.Enter, T18.Enter, T18.Enter, T19.Enter, T20.Enter, T21.Enter, T22
     End Sub
     Private Sub T1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.Leave, T2.Leave, T3.Leave, T4.Leave, _
      T5.Leave, T6.Leave, T7.Leave, T8.Leave, T9.Leave, T10.Leave, T11.Leave, T12.Leave, _
-    T13.Leave, T14.Leave, T15.Leave, T16.Leave, T17.Leave, T18.Leave, T18.Leave, T19.Leave, T20.Leave, _
+    T13.Leave, T14.Leave, T15.Leave, T16.Leave, T17.Leave, T18.Leave, T19.Leave, T20.Leave, _
     T21.Leave, T22.Leave
         StojiNaTB.BackColor = Color.White
 

@@ -195,7 +195,7 @@ Public Class frmOsnovna
     End Sub
 
     Private Sub T1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
-      Handles T1.KeyDown, T3.KeyDown, T2.KeyDown, T4.KeyDown, T3.KeyDown
+      Handles T1.KeyDown, T3.KeyDown, T2.KeyDown, T4.KeyDown
         StojiNaTB = CType(sender, TextBox)
         ImePolja = StojiNaTB.Name
         Dim Ulaz, gSQL, Poruka As String
@@ -461,7 +461,7 @@ Public Class frmOsnovna
 
     End Sub
 
-    Private Sub T1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.Enter, T2.Enter, T3.Enter, T4.Enter, T3.Enter
+    Private Sub T1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.Enter, T2.Enter, T3.Enter, T4.Enter
         StojiNaTB = CType(sender, TextBox)
         StojiNaTB.Select(0, Len(StojiNaTB.Text))
         StojiNaTB.BackColor = Color.Yellow
@@ -475,7 +475,7 @@ Public Class frmOsnovna
 
     End Sub
 
-    Private Sub T1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.Leave, T2.Leave, T3.Leave, T4.Leave, T3.Leave
+    Private Sub T1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.Leave, T2.Leave, T3.Leave, T4.Leave
         StojiNaTB.BackColor = Color.White
     End Sub
 

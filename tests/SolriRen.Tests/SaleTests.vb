@@ -273,8 +273,15 @@ Public Class SaleTests
     Assert.AreEqual("200", TestBaza.Vrednost("SELECT SifraArtikla FROM KasaRacunRadni"))
     Assert.IsFalse(F.DataGridView1.Enabled)
     Kucaj("100")
+    ' F5 from the unlocked price field asks once: the second answer stays unused.
+    F.T1.Text = "100"
+    Tipka(F.T1, Keys.Enter)
+    Tipka(F.T2, Keys.F3)
     Ui.Click("Yes")
-    Tipka(F.T1, Keys.F5)
+    Ui.Click("No")
+    Tipka(F.T3, Keys.F5)
+    Assert.AreEqual(1, Ui.Pending())
+    Ui.ClearAnswers()
     Assert.AreEqual(0, Broj("SELECT COUNT(*) FROM KasaRacunRadni"))
     Assert.AreEqual("0.00", F.lblSvega.Text)
     Assert.AreEqual(0, F.DataGridView1.RowCount)
