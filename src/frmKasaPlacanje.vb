@@ -133,7 +133,7 @@ Public Class frmKasaPlacanje
             Exit Sub
         End If
 
-        If e.KeyChar = Chr(Keys.LWin) Then e.KeyChar = Chr(0)
+        If e.KeyChar = "[" Then e.KeyChar = Chr(0)
         If ImePolja = "T1" Or ImePolja = "T2" Or ImePolja = "T3" Then
             ' Val stops at the second dot, so "1.2.3" reads as 1.2.
             strCeliBrojevi = "0123456789."
